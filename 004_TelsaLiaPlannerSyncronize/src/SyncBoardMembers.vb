@@ -1,0 +1,3 @@
+Public Class SyncBoardMembers
+
+End Class
