@@ -82,6 +82,20 @@ Public Class DoWebPublishing
 
     Private Shared log As ILog = LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType)
 
+    Public Sub New(ByVal LWPlanConnectionString As String, ByVal PublishingTemplateToUse As String, ByVal EventService As no.medarbeideren.Events.EventsService, ByVal User As cUser, ByVal EventGuid As Guid, ByVal LWEventID As Integer, ByVal Action As Integer, ByVal LWSheduledMinisters As Collections.Generic.List(Of LWMinister), ByVal LWIniFile As String)
+        _LWPlanConnectionString = LWPlanConnectionString
+        _PublishingTemplateToUse = PublishingTemplateToUse
+        _EventService = EventService
+        _User = User
+        _EventGuid = EventGuid
+        _LWEventID = LWEventID
+        _Action = Action
+        _LWSheduledMinisters = LWSheduledMinisters
+        _LWIniFile = LWIniFile
+        _bIsSQL = InStr(LWPlanConnectionString, "SQLOLEDB") > 0
+        _LWProductGuid = New Guid("C2F38915-7F6A-4FFB-AD8E-E25DD0D39DD6")
+    End Sub
+
     ''' <summary>
     ''' Returns True only when the service call itself returns True. An empty or missing template
     ''' path, or an exception from the call, gives False. _PublishingTemplateToUse must not be

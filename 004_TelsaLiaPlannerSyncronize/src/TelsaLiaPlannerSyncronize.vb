@@ -60,6 +60,23 @@ Public Class TelsaLiaPlannerSyncronize
 #End Region
 
     ''' <summary>
+    ''' Takes the values of the session that the starter builds, sets both product ids, resolves the
+    ''' plan and system connection strings and the service addresses.
+    ''' </summary>
+    Public Sub New(ByVal session As LWSession)
+        _ConnectionString = session.ConnectionString
+        _LWIniFile = session.LWIniFile
+        _ProductGuid = session.ProductGuid
+        _LWUserID = session.UserID
+        _LWUserName = session.UserName
+        _LSProductGuid = New Guid("B5E3521C-5FAE-4186-9871-7BF4C45AB4E2")
+        _LWProductGuid = New Guid("C2F38915-7F6A-4FFB-AD8E-E25DD0D39DD6")
+        _LWPlanConnectionString = getLWPlanConnectionString()
+        _LWSystemConnectionString = getLWSystemConnectionString()
+        resolveDNS()
+    End Sub
+
+    ''' <summary>
     ''' Any connection string without SQLOLEDB is treated as Access/Jet. That choice selects the
     ''' DELETE *, #date# and True-literal forms used throughout.
     ''' </summary>

@@ -75,6 +75,23 @@ Public Class cUser
     End Property
 #End Region
 
+    ''' <summary>
+    ''' Reads the user's row of tbTelsaLiaPlannerUsers into the planner fields. True when it exists.
+    ''' </summary>
+    Public Function readUser() As Boolean
+        Dim ds As New DataSet
+        Dim cmd As New OleDbCommand("SELECT * FROM tbTelsaLiaPlannerUsers WHERE LWUserID=?", New OleDbConnection(_ConnectionString))
+        cmd.Parameters.AddWithValue("@LWUserID", _LWUserID)
+        Dim da As New OleDbDataAdapter(cmd)
+        da.Fill(ds)
+        If ds.Tables(0).Rows.Count = 0 Then Return False
+        Dim row As DataRow = ds.Tables(0).Rows(0)
+        _LPUserName = "" & row("LPUserName")
+        _LPPassWord = Decrypt("" & row("LPPassWord"), "<encryption-passphrase>")
+        _LPUserGuid = New Guid(row("LPUserGuid").ToString)
+        Return True
+    End Function
+
     Public Function writeUser() As Boolean
         Try
             Dim ds As New DataSet
