@@ -15,7 +15,7 @@ Public Class XtraFormSetup
     Private Shared log As log4net.ILog = _
 log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType)
 
-    Private _ApplicationGud As Guid
+    Private _ApplicationGud As New Guid("B5E3521C-5FAE-4186-9871-7BF4C45AB4E2")
     Private _UserName As String
     Private _PassWord As String
     ''' <summary>
@@ -32,9 +32,9 @@ log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().Dec
     Private _LSLocations As List(Of String)
     Private _LSUtvalg As List(Of String)
     Private _LPGroups() As no.medarbeideren.Resources.ResourceItem
-    Private _SetupFellesrd As Boolean
-    Private _LabsakConnectionstring As String
-    Private _UserDbConnectionstring As String
+    Private _SetupFellesrd As Boolean = ReadFlrAppSetting()
+    Private _LabsakConnectionstring As String = getLabsakConnectionString()
+    Private _UserDbConnectionstring As String = GetUserDBConnectionString()
     Private mbEatCheckEvent As Boolean
 
     Private _SsoURL As String
