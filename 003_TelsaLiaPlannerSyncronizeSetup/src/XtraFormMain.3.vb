@@ -29,7 +29,7 @@ Partial Public Class XtraFormMain
         End Try
     End Sub
 
-    Private Sub XtraFormMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub XtraFormMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         
         Try
@@ -434,7 +434,7 @@ Partial Public Class XtraFormMain
                     ' A match needs "LastName, FirstName" to equal the trimmed contact caption
                     ' exactly, including case. The minister's names are not trimmed. LastName
                     ' "Doe" with FirstName "Jane" matches a caption " Doe, Jane ".
-                    If CType(oLWMinister, Minister).LastName & ", " & CType(oLWMinister, Minister).FirstName = Trim(oLPContact.ResourceCaption) Then
+                    If CType(oLWMinister, LWMinister).LastName & ", " & CType(oLWMinister, LWMinister).FirstName = Trim(oLPContact.ResourceCaption) Then
                         '-- Linked accounts found
                         ListBoxControl4.Items.Add(Trim(oLPContact.ResourceCaption))
                         ListBoxControl5.Items.Add(Trim(oLPContact.ResourceCaption))

@@ -18,12 +18,12 @@ Partial Public Class XtraFormMain
     ''' strings.
     ''' </summary>
     Private Declare Function GetPrivateProfileStringA Lib "kernel32" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As StringBuilder, ByVal nSize As Int32, ByVal lpFileName As String) As Int32
-    Private _ApplicationGud As Guid
+    Private _ApplicationGud As New Guid("C2F38915-7F6A-4FFB-AD8E-E25DD0D39DD6")
     Private _UserName As String
     Private _PassWord As String
     Private _LWIniFile As String
-    Private _VersionIsSQL As Boolean
-    Private _SQLConnectionString As String
+    Private _VersionIsSQL As Boolean = VersionIsSQL()
+    Private _SQLConnectionString As String = If(_VersionIsSQL, getSQLConnectionString(), Nothing)
     Private mbEatCheckEvent As Boolean
     Private _SsoURL As String
     Private _PlannerEventsURL As String

@@ -18,7 +18,7 @@ Public Class SSOLogOn
         Dim txtPassword As New TextBox With {.Name = "txtPassword", .Left = 100, .Top = 42, .Width = 190, .PasswordChar = "*"c}
         Dim btnOK As New Button With {.Text = "OK", .Left = 130, .Top = 75, .DialogResult = DialogResult.OK}
         Dim btnCancel As New Button With {.Text = "Avbryt", .Left = 215, .Top = 75, .DialogResult = DialogResult.Cancel}
-        dlg.Controls.AddRange(New Control() {New Label With {.Text = "Brukernavn:", .Left = 10, .Top = 15}, txtUser, New Label With {.Text = "Passord:", .Left = 10, .Top = 45}, txtPassword, btnOK, btnCancel})
+        dlg.Controls.AddRange(New Control() {New Label With {.Text = "Brukernavn:", .Left = 10, .Top = 15, .Width = 85}, txtUser, New Label With {.Text = "Passord:", .Left = 10, .Top = 45, .Width = 85}, txtPassword, btnOK, btnCancel})
         dlg.AcceptButton = btnOK
         dlg.CancelButton = btnCancel
         Do While dlg.ShowDialog() = DialogResult.OK
