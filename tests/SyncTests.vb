@@ -50,16 +50,16 @@ Public Class SyncTests
     End Sub
 
     ''' <summary>The engine for the product, as 005 builds it; the planner user is stored first unless told not to.</summary>
-    Private Function Engine(ByVal product As String, Optional ByVal storeUser As Boolean = True) As TelsaLiaPlannerSyncronize
-        Dim file As String = If(product = LW, Sync, "labsak.mdb")
+    Private Function Engine(ByVal product As String, Optional ByVal storeUser As Boolean = True, Optional ByVal connection As String = Nothing) As TelsaLiaPlannerSyncronize
+        connection = If(connection, Db(If(product = LW, Sync, "labsak.mdb")))
         If storeUser Then
-            Call New cUser(Db(file)) With {.LWUserID = 1, .LPUserName = "demo", .LPPassWord = "demo", .LPUserGuid = New Guid("b347e8d9-102b-4a1c-aba2-48d9758916dc")}.writeUser()
+            Call New cUser(connection) With {.LWUserID = 1, .LPUserName = "demo", .LPPassWord = "demo", .LPUserGuid = New Guid("b347e8d9-102b-4a1c-aba2-48d9758916dc")}.writeUser()
         End If
-        Return New TelsaLiaPlannerSyncronize(New LWSession With {.ConnectionString = Db(file), .LWIniFile = Path.Combine(_Dir, "TELSALIA.INI"), .ProductGuid = New Guid(product), .UserID = 1, .UserName = "ola"})
+        Return New TelsaLiaPlannerSyncronize(New LWSession With {.ConnectionString = connection, .LWIniFile = Path.Combine(_Dir, "TELSALIA.INI"), .ProductGuid = New Guid(product), .UserID = 1, .UserName = "ola"})
     End Function
 
-    Private Function RunSync(ByVal product As String) As TelsaLiaPlannerSyncronize
-        Dim e As TelsaLiaPlannerSyncronize = Engine(product)
+    Private Function RunSync(ByVal product As String, Optional ByVal connection As String = Nothing) As TelsaLiaPlannerSyncronize
+        Dim e As TelsaLiaPlannerSyncronize = Engine(product, connection:=connection)
         Assert.True(e.ValidateLicense())
         e.doLPSynch(product)
         Return e
@@ -187,5 +187,92 @@ Public Class SyncTests
         Execute("labsak.mdb", "INSERT INTO tbTelsaLiaPlannerActions (ProductID, Action, LWID, EventSubject, EventLabelColor, Success) VALUES ('" & LS & "', 5, 7, 'Menighetsråd', 255, 0)")
         RunSync(LS)
         Assert.True(Planner().Events.Single().Deleted)
+    End Sub
+
+    Private Function Ministers() As String()
+        Return Planner().Events.Single().Resources.Where(Function(r) r.Type = 5).Select(Function(r) r.Name).OrderBy(Function(n) n).ToArray()
+    End Function
+
+    <Theory>
+    <InlineData("0", "ON", "KH")>
+    <InlineData("1", "Ola", "Kari")>
+    <InlineData("2", "Ola Nordmann", "Kari Hansen")>
+    <InlineData("0", "Nordmann", "Hansen")>
+    <InlineData("NULL", "Nordmann", "Hansen")>
+    Public Sub Ministers_AreFoundByTheInsertStaffTypeOrItsFallbacks(ByVal insertStaffType As String, ByVal priest As String, ByVal organist As String)
+        Execute("system.mdb", "UPDATE tbUserSettings SET InsertStaffType=" & insertStaffType)
+        Execute("plan.mdb", "UPDATE tbStaffLink SET Prest='" & priest & "', Organist='" & organist & "'")
+        RunSync(LW)
+        Assert.Equal({"Hansen, Kari", "Nordmann, Ola"}, Ministers())
+    End Sub
+
+    <Fact>
+    Public Sub Ministers_OfAListAreEachMatchedAndAnUnknownOneIsOnlyPublished()
+        Execute("plan.mdb", "UPDATE tbStaffLink SET Prest='Nordmann, Berg', Organist=NULL")
+        RunSync(LW)
+        Assert.Equal({"Nordmann, Ola"}, Ministers())
+        Assert.Contains("Prest: Ola Nordmann,  Berg, organist: </p>", Planner().Events.Single().ExternalPublishText)
+    End Sub
+
+    <Theory>
+    <InlineData("0", "1", False, False)>
+    <InlineData("1", "0", True, False)>
+    Public Sub Publishing_FollowsTheOptions(ByVal publishToWeb As String, ByVal useTemplate As String, ByVal published As Boolean, ByVal withText As Boolean)
+        Execute("system.mdb", "UPDATE tbOptions SET pValue='" & publishToWeb & "' WHERE pName='PublishToWeb'")
+        Execute("system.mdb", "UPDATE tbOptions SET pValue='" & useTemplate & "' WHERE pName='UseTemplatePublishingDetails'")
+        RunSync(LW)
+        Dim ev As PlannerServices.PlannerEvent = Planner().Events.Single()
+        Assert.Equal(published, ev.Published)
+        Assert.Equal(withText, ev.ExternalPublishText IsNot Nothing)
+    End Sub
+
+    <Fact>
+    Public Sub Label_ComesFromTheLocationsColourRowElseTheActionsColour()
+        Execute(Sync, "DELETE FROM tbTelsaLiaPlannerColors")
+        Execute(Sync, "UPDATE tbTelsaLiaPlannerActions SET EventLabelColor=65280")
+        RunSync(LW)
+        Dim ev As PlannerServices.PlannerEvent = Planner().Events.Single()
+        Assert.Equal(Guid.Empty, ev.LabelColorId)
+        Assert.Equal(65280, ev.LabelColor)
+    End Sub
+
+    <Fact>
+    Public Sub Validation_FetchesTheEventsInBatchesOf199()
+        Execute(Sync, "DELETE FROM tbTelsaLiaPlannerActions")
+        Dim data As PlannerServices.PlannerData = Planner()
+        Dim domkirken As New PlannerServices.EventResource With {.Id = data.Locations(0).Id, .Name = "Domkirken", .Type = 2}
+        For n As Integer = 1 To 200
+            Dim ev As New PlannerServices.PlannerEvent With {.Id = Guid.NewGuid(), .Subject = "Høymesse", .Start = New Date(2030, 3, 10, 11, 0, 0), .Deleted = (n = 1)}
+            ev.Resources.Add(domkirken)
+            data.Events.Add(ev)
+            Execute(Sync, "INSERT INTO tbTelsaLiaPlannerActions (ProductID, Action, LWID, EventLabelID, LPEventGuid, EventSubject, EventLabelColor, StartDateTime, Location, Success) VALUES ('" & LW & "', 1, 1, 1, '" & ev.Id.ToString() & "', 'Høymesse', 255, '2030-03-10 11:00:00', 'Domkirken', 1)")
+        Next
+        SavePlanner(data)
+        Using answers As New DialogAnswerer(DialogResult.No)
+            Assert.False(RunSync(LW).LPHasChangedLWEvents)
+            Assert.Equal(1, answers.Messages.Where(Function(m) m.StartsWith("Følgende gudstjeneste er slettet")).Count())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SqlServer_OneDatabaseWithItsOwnDialect()
+        Execute(Sync, "ALTER TABLE tbStaffLink ADD Prest NVARCHAR(255); ALTER TABLE tbStaffLink ADD Organist NVARCHAR(255)")
+        For Each table As String In {"tbMainPlan", "tbChurches", "tbStaff", "tbStaffFunctions", "tbStaffLink", "tbOptions", "tbUserSettings"}
+            Execute(Sync, "ATTACH DATABASE '" & Path.Combine(_Dir, If(table.StartsWith("tbOptions") OrElse table.StartsWith("tbUser"), "system.mdb", "plan.mdb")) & "' AS source; INSERT INTO " & table & " SELECT * FROM source." & table & "; DETACH DATABASE source")
+        Next
+        Execute(Sync, "INSERT INTO tbFeasts1044 VALUES (1, '2. søndag i fastetiden')")
+        Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\Fenlatia Data AS\TelsaLia Worship\Settings\User").SetValue("CurrentUserQuery", "SELECT ID FROM tbMainPlan")
+        Dim sql As String = "Provider=SQLOLEDB;Data Source=" & Path.Combine(_Dir, Sync)
+        RunSync(LW, sql)
+        Dim ev As PlannerServices.PlannerEvent = Planner().Events.Single()
+        Assert.Contains("2. søndag i fastetiden", ev.ExternalPublishText)
+        Assert.True(CBool(Query(Sync, "SELECT Success FROM tbTelsaLiaPlannerActions").Rows(0)(0)))
+        Dim data As PlannerServices.PlannerData = Planner()
+        data.Events(0).Start = New Date(2030, 3, 11, 12, 30, 0)
+        SavePlanner(data)
+        Assert.True(RunSync(LW, sql).LPHasChangedLWEvents)
+        Dim plan As DataRow = Query(Sync, "SELECT * FROM tbMainPlan WHERE ID=1").Rows(0)
+        Assert.Equal(New Date(2030, 3, 11), plan("Date"))
+        Assert.Equal("12:30", CDate(plan("Time")).ToString("HH:mm"))
     End Sub
 End Class
