@@ -239,7 +239,6 @@ Partial Class XtraFormMain
         Me.CheckEdit3.Location = New System.Drawing.Point(9, 37)
         Me.CheckEdit3.Properties.Caption = "Use the publishing details of a template"
         Me.CheckEdit3.Size = New System.Drawing.Size(400, 19)
-        Me.CheckEdit3.Visible = False
         Me.Label8.AutoSize = True
         Me.Label8.Location = New System.Drawing.Point(9, 68)
         Me.Label8.Text = "Template:"
@@ -332,7 +331,7 @@ Partial Class XtraFormMain
         Me.CheckEdit1.Size = New System.Drawing.Size(300, 19)
         Me.SimpleButton9.Location = New System.Drawing.Point(608, 563)
         Me.SimpleButton9.Size = New System.Drawing.Size(83, 23)
-        Me.SimpleButton9.Text = "Refresh"
+        Me.SimpleButton9.Text = "Oppdater"
         Me.SimpleButton9.ToolTip = "Refresh all data..."
         Me.SimpleButton9.Visible = False
         Me.SimpleButton2.Location = New System.Drawing.Point(697, 563)
