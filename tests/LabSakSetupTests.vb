@@ -9,6 +9,7 @@ Imports Xunit
 
 ''' <summary>The Saksbehandler setup form (002) as its start shows it, on a LabSak database and the planner stand-in's sample data.</summary>
 Public Class LabSakSetupTests
+    Inherits SetupFormTests
     Implements IDisposable
 
     Private Const Sample As String = "INSERT INTO tbMSteder VALUES ('Domkirken'), ('Kapellet'), ('Menighetshuset'); INSERT INTO tbUtvalg VALUES ('Barnekor'), ('Menighetsråd')"
@@ -17,7 +18,6 @@ Public Class LabSakSetupTests
     Private Const Konsert As String = "332f9feb-a5da-4344-8ac1-b21b0ada3ebd"
     Private ReadOnly _Planner As String = StartPlanner()
     Private ReadOnly _Answerer As New DialogAnswerer(DialogResult.OK)
-    Private _Form As XtraFormSetup
     Private _LabSak As String
 
     ''' <summary>Makes the LabSak and user databases, sets the registry values that name them and shows the form.</summary>
@@ -37,37 +37,6 @@ Public Class LabSakSetupTests
         AddHandler Application.ThreadException, noDll
         _Form.Show()
         RemoveHandler Application.ThreadException, noDll
-    End Sub
-
-    Private Sub LogIn(ByVal user As String, ByVal password As String)
-        Find(Of TextEdit)("TextEdit1").Text = user
-        Find(Of TextEdit)("TextEdit2").Text = password
-        Click("SimpleButton1")
-    End Sub
-
-    Private Function Find(Of T As Control)(ByVal name As String) As T
-        Return CType(_Form.Controls.Find(name, True).Single(), T)
-    End Function
-
-    Private Sub Click(ByVal button As String)
-        Find(Of SimpleButton)(button).PerformClick()
-    End Sub
-
-    ''' <summary>A mouse click on a control that has no PerformClick.</summary>
-    Private Shared Sub Click(ByVal control As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(control, {EventArgs.Empty})
-    End Sub
-
-    Private Function Items(ByVal list As String) As String()
-        Return Find(Of ListBoxControl)(list).Items.Cast(Of Object).Select(Function(i) i.ToString()).ToArray()
-    End Function
-
-    Private Function Page(ByVal index As Integer) As XtraTabPage
-        Return Find(Of XtraTabControl)("XtraTabControl1").TabPages(index)
-    End Function
-
-    Private Sub ShowPage(ByVal index As Integer)
-        Find(Of XtraTabControl)("XtraTabControl1").SelectedTabPage = Page(index)
     End Sub
 
     ''' <summary>The rows of a LabSak query, columns joined by | and rows by ;.</summary>

@@ -1,5 +1,7 @@
 Imports System.IO
 Imports System.Reflection
+Imports DevExpress.XtraEditors
+Imports DevExpress.XtraTab
 Imports Xunit
 
 ' The planner stand-in listens on the one port of 004's settings, and the windows share one UI thread.
@@ -52,5 +54,41 @@ Friend Class DialogAnswerer
 
     Public Sub Dispose() Implements IDisposable.Dispose
         _Timer.Dispose()
+    End Sub
+End Class
+
+''' <summary>Drives a setup program's form as a user would: its controls are reached through the form's fields.</summary>
+Public MustInherit Class SetupFormTests
+    Protected _Form As Form
+
+    Protected Function Find(Of T)(ByVal name As String) As T
+        Return CType(_Form.GetType().GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(_Form), T)
+    End Function
+
+    Protected Sub LogIn(ByVal user As String, ByVal password As String)
+        Find(Of TextEdit)("TextEdit1").Text = user
+        Find(Of TextEdit)("TextEdit2").Text = password
+        Click("SimpleButton1")
+    End Sub
+
+    Protected Sub Click(ByVal button As String)
+        Find(Of Button)(button).PerformClick()
+    End Sub
+
+    ''' <summary>A mouse click on a control that has no PerformClick.</summary>
+    Protected Shared Sub Click(ByVal control As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(control, {EventArgs.Empty})
+    End Sub
+
+    Protected Function Items(ByVal list As String) As String()
+        Return Find(Of ListBoxControl)(list).Items.Cast(Of Object).Select(Function(i) i.ToString()).ToArray()
+    End Function
+
+    Protected Function Page(ByVal index As Integer) As XtraTabPage
+        Return Find(Of XtraTabControl)("XtraTabControl1").TabPages(index)
+    End Function
+
+    Protected Sub ShowPage(ByVal index As Integer)
+        Find(Of XtraTabControl)("XtraTabControl1").SelectedTabPage = Page(index)
     End Sub
 End Class

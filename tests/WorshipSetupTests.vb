@@ -9,6 +9,7 @@ Imports Xunit
 
 ''' <summary>The Worship setup form (003) as its start shows it, on stubs/OleDb/sample.sh's data and the planner stand-in's sample data.</summary>
 Public Class WorshipSetupTests
+    Inherits SetupFormTests
     Implements IDisposable
 
     ' Ids of stubs/PlannerServices/sample.xml
@@ -18,7 +19,6 @@ Public Class WorshipSetupTests
     Private ReadOnly _Planner As String = StartPlanner()
     Private ReadOnly _Answerer As New DialogAnswerer(AddressOf Answer)
     Private ReadOnly _Folder As String = Path.Combine(Path.GetTempPath(), "worship-" & Guid.NewGuid().ToString("N"))
-    Private _Form As XtraFormMain
     Private _Pick As Integer = -1
 
     ''' <summary>Message boxes get OK; the context picker gets the chosen context (_Pick).</summary>
@@ -41,38 +41,6 @@ Public Class WorshipSetupTests
         ' Load reads the version of TelsaLia.Planner.Syncronize.dll in Application.StartupPath, the test host's folder here.
         Assert.Equal({"XtraFormMain_Load: " & Application.StartupPath & "\TelsaLia.Planner.Syncronize.dll"}, _Answerer.Messages)
         _Answerer.Messages.Clear()
-    End Sub
-
-    Private Sub LogIn(ByVal user As String, ByVal password As String)
-        Find(Of TextEdit)("TextEdit1").Text = user
-        Find(Of TextEdit)("TextEdit2").Text = password
-        Click("SimpleButton1")
-    End Sub
-
-    ''' <summary>A control of the form by its field (the designer gives the controls no Name).</summary>
-    Private Function Find(Of T)(ByVal name As String) As T
-        Return CType(GetType(XtraFormMain).GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(_Form), T)
-    End Function
-
-    Private Sub Click(ByVal button As String)
-        Find(Of Control)(button).GetType().GetMethod("PerformClick").Invoke(Find(Of Control)(button), Nothing)
-    End Sub
-
-    ''' <summary>A mouse click on a control that has no PerformClick.</summary>
-    Private Shared Sub Click(ByVal control As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(control, {EventArgs.Empty})
-    End Sub
-
-    Private Function Items(ByVal list As String) As String()
-        Return Find(Of ListBoxControl)(list).Items.Cast(Of Object).Select(Function(i) i.ToString()).ToArray()
-    End Function
-
-    Private Function Page(ByVal index As Integer) As XtraTabPage
-        Return Find(Of XtraTabControl)("XtraTabControl1").TabPages(index)
-    End Function
-
-    Private Sub ShowPage(ByVal index As Integer)
-        Find(Of XtraTabControl)("XtraTabControl1").SelectedTabPage = Page(index)
     End Sub
 
     Private Function Connection(ByVal file As String) As DBUtils
