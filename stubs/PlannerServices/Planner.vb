@@ -48,7 +48,7 @@ Public Class Planner
 
     Public Function DeleteEvent(ByVal UserName As String, ByVal Password As String, ByVal ProductId As Guid, ByVal EventId As Guid) As Boolean
         Authenticate(UserName, Password)
-        Dim ev = Data.Events.Find(Function(e) e.Id = EventId AndAlso Not e.Deleted)
+        Dim ev = LiveEvent(EventId)
         If ev Is Nothing Then Return False
         ev.Deleted = True
         Changed = True
@@ -90,7 +90,7 @@ Public Class Planner
 
     Public Function PublishOrUnpublishEvent(ByVal Username As String, ByVal Password As String, ByVal ProductId As Guid, ByVal EventId As Guid, ByVal Publish As Boolean, ByVal PublishText As String) As Boolean
         Authenticate(Username, Password)
-        Dim ev = Data.Events.Find(Function(e) e.Id = EventId AndAlso Not e.Deleted)
+        Dim ev = LiveEvent(EventId)
         If ev Is Nothing Then Return False
         ev.Published = Publish
         ev.PublishText = PublishText
@@ -100,7 +100,7 @@ Public Class Planner
 
     Public Function SetExternalPublishText(ByVal Username As String, ByVal Password As String, ByVal ProductId As Guid, ByVal EventId As Guid, ByVal ExternalPublishText As String) As Boolean
         Authenticate(Username, Password)
-        Dim ev = Data.Events.Find(Function(e) e.Id = EventId AndAlso Not e.Deleted)
+        Dim ev = LiveEvent(EventId)
         If ev Is Nothing Then Return False
         ev.ExternalPublishText = ExternalPublishText
         Changed = True
@@ -170,8 +170,13 @@ Public Class Planner
         Return u
     End Function
 
+    ''' <summary>The event with this id unless it is unknown or deleted (Nothing then).</summary>
+    Private Function LiveEvent(ByVal id As Guid) As PlannerEvent
+        Return Data.Events.Find(Function(e) e.Id = id AndAlso Not e.Deleted)
+    End Function
+
     Private Function FindEvent(ByVal id As Guid) As PlannerEvent
-        Dim ev = Data.Events.Find(Function(e) e.Id = id AndAlso Not e.Deleted)
+        Dim ev = LiveEvent(id)
         If ev Is Nothing Then Throw New Exception("Event " & id.ToString() & " does not exist")
         Return ev
     End Function
