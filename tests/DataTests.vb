@@ -8,7 +8,7 @@ Friend Module TestDatabase
     ''' <summary>A fresh database file made from stubs/OleDb/schema.sql plus the given SQL; returns its Jet connection string.</summary>
     Friend Function NewDatabase(ParamArray sql() As String) As String
         Dim file As String = Path.GetTempFileName()
-        Dim schema As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "OleDb", "schema.sql")
+        Dim schema As String = Path.Combine(Root, "stubs", "OleDb", "schema.sql")
         Using connection As New SqliteConnection("Data Source=" & file)
             connection.Open()
             Using command = connection.CreateCommand()
