@@ -52,7 +52,7 @@ Public Class LabSakSetupTests
         LogIn("demo", "")
         LogIn("demo", "wrong")
         Assert.False(Page(2).PageEnabled)
-        LogIn("demo", "demo")
+        LogInWithEnter("demo", "demo")
         Assert.Equal({"Skriv inn brukernavn", "Skriv inn passord.", "Kunne ikke logge på din konto. Sjekk at brukernavn og passord er korrekt."}, _Answerer.Messages)
         Assert.Equal("Ola Nordmann", Page(1).Controls.Find("CheckedListBoxControl1", True).Cast(Of CheckedListBoxControl).Single().Items(0).ToString())
         Assert.Equal({"Domkirken", "Kapellet", "Menighetshuset"}, Items("ListBoxControl2"))

@@ -71,6 +71,13 @@ Public MustInherit Class SetupFormTests
         Click("SimpleButton1")
     End Sub
 
+    ''' <summary>Logs in as a user who presses Enter in the password box.</summary>
+    Protected Sub LogInWithEnter(ByVal user As String, ByVal password As String)
+        Find(Of TextEdit)("TextEdit1").Text = user
+        Find(Of TextEdit)("TextEdit2").Text = password
+        GetType(Control).GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Find(Of TextEdit)("TextEdit2"), {New KeyPressEventArgs(ChrW(13))})
+    End Sub
+
     Protected Sub Click(ByVal button As String)
         Find(Of Button)(button).PerformClick()
     End Sub

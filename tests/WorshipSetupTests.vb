@@ -115,10 +115,7 @@ Public Class WorshipSetupTests
     <Fact>
     Public Sub EnterInThePassword_LogsIn_AndRefreshRereadsTheLists()
         Open()
-        Find(Of TextEdit)("TextEdit1").Text = "demo"
-        Dim password = Find(Of TextEdit)("TextEdit2")
-        password.Text = "demo"
-        GetType(Control).GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(password, {New KeyPressEventArgs(ChrW(13))})
+        LogInWithEnter("demo", "demo")
         Assert.True(Page(2).PageEnabled)
         Execute("plan.mdb", "INSERT INTO tbChurches VALUES (3, 'Menighetshuset')")
         Click("SimpleButton9")

@@ -1099,7 +1099,7 @@ log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().Dec
     ''' <summary>
     ''' Enter, Chr(13), triggers the login button only when a password has been typed.
     ''' </summary>
-    Private Sub TextEdit2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextEdit2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextEdit2.KeyPress
         Try
             Dim chCR As Char = Chr(13)
             If e.KeyChar = chCR Then
