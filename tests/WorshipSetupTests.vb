@@ -87,7 +87,8 @@ Public Class WorshipSetupTests
     ''' <summary>With several contexts and none saved the picker asks; switching later asks again and saves the new top organisation.</summary>
     <Fact>
     Public Sub Contexts_ArePickedAtLogInAndSwitched()
-        File.WriteAllText(_Planner, File.ReadAllText(_Planner).Replace("</Contexts>", OtherContext).Replace("</Organisations>", "<Organisation><Id>11111111-2222-3333-4444-555555555555</Id><Name>Annet fellesråd</Name></Organisation></Organisations>"))
+        File.WriteAllText(_Planner, File.ReadAllText(_Planner).Replace("</Contexts>", OtherContext).Replace("</Organisations>", "<Organisation><Id>11111111-2222-3333-4444-555555555555</Id><Name>Annet fellesråd</Name></Organisation></Organisations>") _
+            .Replace("</Locations>", "<Resource><Id>d1f0c3a2-0000-4000-8000-000000000001</Id><Name>Kapellet</Name><OrganisationId>11111111-2222-3333-4444-555555555555</OrganisationId></Resource></Locations>"))
         Open()
         _Pick = 0
         LogIn("demo", "demo")
@@ -97,7 +98,8 @@ Public Class WorshipSetupTests
         Click("SimpleButton11")
         Assert.Equal("Annen menighet", Find(Of Label)("Label7").Text)
         Assert.Equal("11111111-2222-3333-4444-555555555555", Rows("system.mdb", "SELECT pValue FROM tbOptions WHERE pName='SynchTopOrgGUID'"))
-        Assert.Empty(Items("ListBoxControl3"))
+        Assert.Equal({"Kapellet"}, Items("ListBoxControl3"))
+        Assert.Equal({"Kapellet"}, Items("ListBoxControl1"))
     End Sub
 
     ''' <summary>A saved top organisation picks its context without asking, and the switch button shows while the user has others.</summary>

@@ -170,6 +170,7 @@ Partial Public Class XtraFormMain
 
                 '' Get HR / Planner Locations.
                 ListBoxControl3.Items.Clear()
+                ListBoxControl1.Items.Clear()
                 _LPLocations = getLPLocations(UserName, PassWord)
                 For Each _cu As ResourceItem In _LPLocations
                     ListBoxControl3.Items.Add(_cu.ResourceCaption)
