@@ -209,16 +209,25 @@ Public Class WorshipSetupTests
         Dim fileDialog As FileDialog = Find(Of FileDialog)("OpenFileDialog1")
         ' Mono's file dialog opens on the desktop folder and stops at a message when it is missing.
         Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory))
-        Using chooser As New DialogAnswerer(Sub(f)
-                                                If f.Text <> "Select publishing template" Then Exit Sub
-                                                GetType(FileDialog).GetField("fileNameComboBox", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(fileDialog).Text = chosen
-                                                CType(GetType(FileDialog).GetField("openSaveButton", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(fileDialog), Button).PerformClick()
-                                            End Sub)
-            Click("SimpleButton12")
-        End Using
+        Dim choose = Sub(fileName As String)
+                         Using chooser As New DialogAnswerer(Sub(f)
+                                                                 If f.Text <> "Select publishing template" Then Exit Sub
+                                                                 GetType(FileDialog).GetField("fileNameComboBox", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(fileDialog).Text = fileName
+                                                                 CType(GetType(FileDialog).GetField("openSaveButton", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(fileDialog), Button).PerformClick()
+                                                             End Sub)
+                             Click("SimpleButton12")
+                         End Using
+                     End Sub
+        choose(chosen)
         Assert.Equal(Path.GetFileName(chosen), Rows("system.mdb", "SELECT pValue FROM tbOptions WHERE pName='PublishingTemplatePath'"))
         Assert.True(File.Exists(Path.Combine(_Folder, Path.GetFileName(chosen))))
         File.Delete(chosen)
+        ' The template that already is in the template folder is saved as it is, with no copy question.
+        _Answerer.Messages.Clear()
+        choose(Path.Combine(_Folder, "template.htm"))
+        Assert.Equal("template.htm", Rows("system.mdb", "SELECT pValue FROM tbOptions WHERE pName='PublishingTemplatePath'"))
+        Assert.True(File.Exists(Path.Combine(_Folder, "template.htm")))
+        Assert.Empty(_Answerer.Messages)
     End Sub
 
     <Fact>

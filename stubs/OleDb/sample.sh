@@ -37,5 +37,5 @@ INSERT INTO tbTelsaLiaPlannerActions (ProductID, Action, LWID, EventSubject, Eve
   VALUES ('B5E3521C-5FAE-4186-9871-7BF4C45AB4E2', 1, 7, 'Menighetsrådsmøte', 'Sakliste følger', 255, '2030-04-02 18:00:00', 'Domkirken', 'Barnekor', 0);
 SQL
 sqlite3 "$dir/BRUKERE.MDB" "INSERT INTO tbSlsUsers VALUES (1, 'Ola Nordmann'), (2, 'Kari Hansen');"
-printf '[Files]\nPlanFile=%s/plan.mdb\nSystemFile=%s/system.mdb\nTemplatePath=%s/\nLiturgyFile=%s/plan.mdb\n' "$dir" "$dir" "$dir" "$dir" > "$dir/TELSALIA.INI"
+printf '[Files]\nPlanFile=%s/plan.mdb\nSystemFile=%s/system.mdb\nTemplatePath=%s\\\nLiturgyFile=%s/plan.mdb\n' "$dir" "$dir" "$dir" "$dir" > "$dir/TELSALIA.INI"
 printf '<h2>[LITURGY] [DATE] [TIME]</h2><p>[LOCATION] - [LITURGICAL_DAY]</p><p>Prest: [PREST], organist: [ORGANIST]</p><p>Dåp: [BAPTIZM]</p>\n' > "$dir/template.htm"
