@@ -76,6 +76,7 @@ Public Class fStarter
 
         ' This runs after both success and failure. The shutdown mode is AfterMainFormCloses, so
         ' it ends the program.
+        NotifyIcon1.Dispose()
         Me.Close()
     End Sub
 
