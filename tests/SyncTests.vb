@@ -214,6 +214,19 @@ Public Class SyncTests
         Assert.Contains("Prest: Ola Nordmann,  Berg, organist: </p>", Planner().Events.Single().ExternalPublishText)
     End Sub
 
+    <Fact>
+    Public Sub Publishing_MergesTheWholeTemplateWhenAFieldIsEmptyOrHoldsABracket()
+        Execute("plan.mdb", "UPDATE tbMainPlan SET ServType='Høymesse 2]', DayColor=NULL")
+        Execute("plan.mdb", "UPDATE tbStaffLink SET Organist=NULL")
+        Using answers As New DialogAnswerer(DialogResult.OK)
+            RunSync(LW)
+            Assert.Empty(answers.Messages)
+        End Using
+        Dim text As String = Planner().Events.Single().ExternalPublishText
+        Assert.StartsWith("<h2>Høymesse 2] ", text)
+        Assert.Contains("organist: </p><p>Dåp: JA</p>", text)
+    End Sub
+
     <Theory>
     <InlineData("0", "1", False, False)>
     <InlineData("1", "0", True, False)>

@@ -178,13 +178,13 @@ Public Class DoWebPublishing
 
                 ' Strips every leftover [...] token, including any bracketed text inside values
                 ' already merged, such as the scripture HTML. Each pass removes all copies of the
-                ' first token. If a "[" remains with no "]" in the text, nothing is removed, and
+                ' first token. If a "[" remains with no "]" after it, nothing is removed, and
                 ' only the 100-pass cap ends the loop.
                 Do While InStr(sPubContent, "[") > 0
                     iCount += 1
                     iStartPos = InStr(sPubContent, "[")
                     If iStartPos > 0 Then
-                        iEndPos = InStr(sPubContent, "]")
+                        iEndPos = InStr(iStartPos, sPubContent, "]")
                         If iEndPos > 0 Then
                             ' Length covers both brackets: with "[" at 5 and "]" at 12, Mid takes
                             ' 8 characters.
@@ -277,7 +277,7 @@ Public Class DoWebPublishing
     ''' <summary>
     ''' Loads one tbMainPlan row by ID. Returns an empty list when the row is missing or on an early
     ''' error. An exception partway through keeps only the fields added before it. A DBNull in Date,
-    ''' Time, Feast_ID, DayColor or BibTxt_ID throws at its conversion.
+    ''' Time, Feast_ID, DayColor or BibTxt_ID gives an empty field.
     ''' </summary>
     Private Function getService(ByVal LWEventID As Integer) As Collections.Generic.List(Of PublishingField)
         Dim l_fieldList As Collections.Generic.List(Of PublishingField) = New Collections.Generic.List(Of PublishingField)
@@ -310,7 +310,7 @@ Public Class DoWebPublishing
                     .FieldType = fldTypeDate
                     ' ShortDate and ShortTime use the current thread culture, so the published
                     ' format follows the machine settings.
-                    .FieldValue = FormatDateTime(CType(dr("Date"), Date), DateFormat.ShortDate)
+                    .FieldValue = If(IsDBNull(dr("Date")), "", FormatDateTime(CType(dr("Date"), Date), DateFormat.ShortDate))
                     .MergeFieldName = "DATE"
                 End With
                 l_fieldList.Add(p)
@@ -319,7 +319,7 @@ Public Class DoWebPublishing
                 With p
                     .FieldName = "Time"
                     .FieldType = fldTypeTime
-                    .FieldValue = FormatDateTime(CType(dr("Time"), Date), DateFormat.ShortTime)
+                    .FieldValue = If(IsDBNull(dr("Time")), "", FormatDateTime(CType(dr("Time"), Date), DateFormat.ShortTime))
                     .MergeFieldName = "TIME"
                 End With
                 l_fieldList.Add(p)
@@ -328,7 +328,7 @@ Public Class DoWebPublishing
                 With p
                     .FieldName = "Feast"
                     .FieldType = fldTypeText
-                    .FieldValue = resolveFeastName(CType(dr("Feast_ID"), Integer))
+                    .FieldValue = If(IsDBNull(dr("Feast_ID")), "", resolveFeastName(CType(dr("Feast_ID"), Integer)))
                     .MergeFieldName = "LITURGICAL_DAY"
                 End With
                 l_fieldList.Add(p)
@@ -355,7 +355,7 @@ Public Class DoWebPublishing
                 With p
                     .FieldName = "DayColor"
                     .FieldType = fldTypeText
-                    .FieldValue = resolveDayColor(CType(dr("DayColor"), Integer))
+                    .FieldValue = If(IsDBNull(dr("DayColor")), "", resolveDayColor(CType(dr("DayColor"), Integer)))
                     .MergeFieldName = "LITURGICAL_COLOUR"
                 End With
                 l_fieldList.Add(p)
@@ -408,7 +408,7 @@ Public Class DoWebPublishing
                     ' The HTML is inserted unescaped, and the bracket cleanup afterwards also
                     ' strips any [...] inside it.
                     .FieldType = fldTypeHTML
-                    .FieldValue = resolveScriptureReading(CType(dr("BibTxt_ID"), Integer))
+                    .FieldValue = If(IsDBNull(dr("BibTxt_ID")), "", resolveScriptureReading(CType(dr("BibTxt_ID"), Integer)))
                     .MergeFieldName = "SERMON_TEXT"
                 End With
                 l_fieldList.Add(p)

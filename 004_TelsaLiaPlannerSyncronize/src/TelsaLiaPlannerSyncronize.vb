@@ -255,6 +255,7 @@ Public Class TelsaLiaPlannerSyncronize
 
 
         Dim bIsSQL As Boolean
+        Dim SQLConnection As OleDbConnection = Nothing
         Try
 
 
@@ -274,7 +275,7 @@ Public Class TelsaLiaPlannerSyncronize
                 szQuery = "DELETE * FROM tbOptions WHERE pName=?"
             End If
 
-            Dim SQLConnection As New OleDbConnection(ConnectionString)
+            SQLConnection = New OleDbConnection(ConnectionString)
             Dim SQLCommand As OleDb.OleDbCommand
 
             SQLConnection.Open()
@@ -294,6 +295,8 @@ Public Class TelsaLiaPlannerSyncronize
 
         Catch ex As Exception
             MsgBox("SaveLContext: " & ex.Message)
+        Finally
+            If SQLConnection IsNot Nothing Then SQLConnection.Close()
         End Try
 
     End Sub
@@ -515,9 +518,9 @@ Public Class TelsaLiaPlannerSyncronize
         End Select
 
 
+        Dim Connection As System.Data.OleDb.OleDbConnection = Nothing
         Try
             Dim row As System.Data.DataRow
-            Dim Connection As System.Data.OleDb.OleDbConnection
             Dim sQuery As String
             Dim Adapter As OleDb.OleDbDataAdapter
             Dim command As OleDb.OleDbCommand
@@ -752,11 +755,15 @@ Public Class TelsaLiaPlannerSyncronize
 
 
             Connection.Close()
+            bRetVal = True
 
         Catch ex As Exception
             MsgBox("Exception in doLPSynch: " & ex.Message)
             If log.IsDebugEnabled() Then log.Debug("Exception in doLPSynch: " & ex.Message)
+        Finally
+            If Connection IsNot Nothing Then Connection.Close()
         End Try
+        Return bRetVal
 
     End Function
 
@@ -914,7 +921,9 @@ Public Class TelsaLiaPlannerSyncronize
                                 ' tbTelsaLiaPlannerSyncedResources, not those read from the
                                 ' planner, so only resources this sync recorded are unassigned.
                                 ResourcesToAssign = getAllAssignedResources(row("LWID"), connection)
-                                ResourceService.UnassignResources(_User.LPUserName, _User.LPPassWord, EventGuid, ResourcesToAssign.ToArray, _LSProductGuid)
+                                If ResourcesToAssign IsNot Nothing Then
+                                    ResourceService.UnassignResources(_User.LPUserName, _User.LPPassWord, EventGuid, ResourcesToAssign.ToArray, _LSProductGuid)
+                                End If
 
                                 ' The local records are cleared only if the unassign call returns
                                 ' without an exception.
@@ -1407,7 +1416,7 @@ Public Class TelsaLiaPlannerSyncronize
             Select Case bIsBaptizm
                 Case False
 
-                    EventService.RemoveExtensionFromEvent(_User.LPUserName, _User.LWPassWord, _LWProductGuid, EventGuid, BaptizmExtensionGuid)
+                    EventService.RemoveExtensionFromEvent(_User.LPUserName, _User.LPPassWord, _LWProductGuid, EventGuid, BaptizmExtensionGuid)
                     If log.IsDebugEnabled Then
                         log.Debug("LWEventID=" & LWEventID & " BaptizmExtension REMOVED")
                     End If
@@ -1415,7 +1424,7 @@ Public Class TelsaLiaPlannerSyncronize
 
                 Case True
 
-                    EventService.AddEventExtensionToEvent(_User.LPUserName, _User.LWPassWord, _LWProductGuid, EventGuid, BaptizmExtensionGuid)
+                    EventService.AddEventExtensionToEvent(_User.LPUserName, _User.LPPassWord, _LWProductGuid, EventGuid, BaptizmExtensionGuid)
                     If log.IsDebugEnabled Then
                         log.Debug("LWEventID=" & LWEventID & " BaptizmExtension ADDED")
                     End If
@@ -2350,6 +2359,7 @@ Public Class TelsaLiaPlannerSyncronize
                     log.Error("Error in validateLWEvents creating GUID-list: ", ex)
                 End If
 
+                lwConnection.Close()
                 Throw
 
             End Try
@@ -2382,6 +2392,7 @@ Public Class TelsaLiaPlannerSyncronize
                 If log.IsErrorEnabled Then
                     log.Error("Error in validateLWEvents getting events: ", ex)
                 End If
+                lwConnection.Close()
                 Throw
             End Try
 
@@ -2528,6 +2539,7 @@ Public Class TelsaLiaPlannerSyncronize
         Dim sQuery As String
         Dim sSQLDateString As String
         Dim LPGuidToFetch As Guid
+        Dim LSConnection As OleDb.OleDbConnection = Nothing
 
         LPEvent = Nothing
 
@@ -2550,7 +2562,7 @@ Public Class TelsaLiaPlannerSyncronize
 
 
             If LSDataset.Tables(0).Rows.Count > 0 Then
-                Dim LSConnection As OleDb.OleDbConnection = New OleDb.OleDbConnection(_LWPlanConnectionString)
+                LSConnection = New OleDb.OleDbConnection(_LWPlanConnectionString)
                 LSConnection.Open()
                 LSLocations = getLSLocations(LSConnection)
 
@@ -2606,6 +2618,8 @@ Public Class TelsaLiaPlannerSyncronize
 
         Catch ex As Exception
             MsgBox("validateLSEvents: Error fetching data: " & ex.Message, MsgBoxStyle.Critical)
+        Finally
+            If LSConnection IsNot Nothing Then LSConnection.Close()
         End Try
 
     End Function

@@ -73,8 +73,8 @@ Public Class TelsaLiaSyncMinisters
     ''' <remarks></remarks>
     Private Function resolveLWMinisterInsertType() As Integer
         ' If no tbUserSettings row exists for the user, Rows(0) throws. The catch shows a message
-        ' and the function ends without a Return, so the result is 0, which is InsertAbbreviation.
-        ' The same 0 comes back when no connection string could be built.
+        ' and the function returns InsertLastName, as it does when no connection string could be
+        ' built.
         Try
             Dim nResult As Integer
             Dim odsUserSettings As New DataSet
@@ -129,6 +129,7 @@ Public Class TelsaLiaSyncMinisters
             MsgBox("resolveLWMinisterInsertType: " & ex.Message(), MsgBoxStyle.Critical)
             _log.Error("Error in resolveLWMinisterInsertType: " & ex.Message())
         End Try
+        Return InsertLastName
     End Function
 
 
@@ -754,7 +755,7 @@ Public Class TelsaLiaSyncMinisters
                             Else
                                 'One minister for function
                                 ministerQuery = New LWMinister
-                                ministerQuery.CaptionInServicePlan = sMinisters
+                                ministerQuery.CaptionInServicePlan = Trim(sMinisters)
                                 ministerQuery.MinisterFunction = sName
                                 'Get minister specifics from staff function or contact.
                                 ministerQuery = resolveLWMinister(ministerQuery, connection)

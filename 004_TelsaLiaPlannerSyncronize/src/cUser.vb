@@ -93,9 +93,9 @@ Public Class cUser
     End Function
 
     Public Function writeUser() As Boolean
+        Dim conn As OleDbConnection = Nothing
         Try
             Dim ds As New DataSet
-            Dim conn As OleDbConnection
             Dim da As OleDbDataAdapter
             Dim cmd As OleDbCommand
             Dim sql As String
@@ -119,7 +119,7 @@ Public Class cUser
                 cmd.CommandText = sql
                 cmd.Parameters.Clear()
                 cmd.Parameters.AddWithValue("@LWUserName", If(_LWUserName, String.Empty))
-                cmd.Parameters.AddWithValue("@LWPassWord", If(_LWPassWord, String.Empty))
+                cmd.Parameters.AddWithValue("@LWPassWord", If(Encrypt(_LWPassWord, "<encryption-passphrase>"), String.Empty))
                 cmd.Parameters.AddWithValue("@LPUserGuid", _LPUserGuid.ToString)
                 cmd.Parameters.AddWithValue("@LPUserName", If(_LPUserName, String.Empty))
                 cmd.Parameters.AddWithValue("@LPPassWord", If(Encrypt(_LPPassWord, "<encryption-passphrase>"), String.Empty))
@@ -137,7 +137,7 @@ Public Class cUser
             cmd.Parameters.Clear()
             cmd.Parameters.AddWithValue("@LWUserID", _LWUserID)
             cmd.Parameters.AddWithValue("@LWUserName", If(_LWUserName, String.Empty))
-            cmd.Parameters.AddWithValue("@LWPassWord", If(_LWPassWord, String.Empty))
+            cmd.Parameters.AddWithValue("@LWPassWord", If(Encrypt(_LWPassWord, "<encryption-passphrase>"), String.Empty))
             cmd.Parameters.AddWithValue("@LPUserGuid", _LPUserGuid.ToString)
             cmd.Parameters.AddWithValue("@LPUserName", If(_LPUserName, String.Empty))
             cmd.Parameters.AddWithValue("@LPPassWord", If(Encrypt(_LPPassWord, "<encryption-passphrase>"), String.Empty))
@@ -146,6 +146,8 @@ Public Class cUser
             writeUser = True
         Catch ex As Exception
             MsgBox("cUser.writeUser: " & ex.Message, MsgBoxStyle.Critical)
+        Finally
+            If conn IsNot Nothing Then conn.Close()
         End Try
     End Function
 

@@ -107,14 +107,15 @@ Public Class Planner
         Return True
     End Function
 
-    ''' <summary>The client sends the Worship password here, so the extension calls check no password.</summary>
     Public Sub AddEventExtensionToEvent(ByVal Username As String, ByVal Password As String, ByVal ProductId As Guid, ByVal EventId As Guid, ByVal ExtensionId As Guid)
+        Authenticate(Username, Password)
         Dim ev = FindEvent(EventId)
         If Not ev.Extensions.Contains(ExtensionId) Then ev.Extensions.Add(ExtensionId)
         Changed = True
     End Sub
 
     Public Function RemoveExtensionFromEvent(ByVal Username As String, ByVal Password As String, ByVal ProductId As Guid, ByVal EventId As Guid, ByVal ExtensionId As Guid) As Boolean
+        Authenticate(Username, Password)
         FindEvent(EventId).Extensions.Remove(ExtensionId)
         Changed = True
         Return True
