@@ -76,6 +76,11 @@ Public Class LabSakSetupTests
         Click(labels(1))
         Click("SimpleButton3")
         Assert.Equal(Kapellet & "|16711680|" & Konsert, Rows("SELECT * FROM tbTelsaLiaPlannerColors"))
+        ' Another location saves nothing until one of its labels is picked.
+        Find(Of ListBoxControl)("ListBoxControl1").SelectedItem = "Domkirken"
+        Assert.False(Find(Of SimpleButton)("SimpleButton3").Enabled)
+        Click("SimpleButton3")
+        Assert.Equal(Kapellet & "|16711680|" & Konsert, Rows("SELECT * FROM tbTelsaLiaPlannerColors"))
     End Sub
 
     <Fact>

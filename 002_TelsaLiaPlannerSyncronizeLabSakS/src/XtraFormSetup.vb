@@ -636,9 +636,12 @@ log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().Dec
             Dim objLabels() As no.medarbeideren.Resources.LabelSerialized
 
             Me.FlowLayoutPanel1.Controls.Clear()
-            ' This resets the preview, so a location with no saved colour shows no choice.
+            ' This resets the preview, so a location with no saved colour shows no choice, and
+            ' saving waits for a label of this location to be picked.
             Me.LabelControl14.BackColor = Me.LabelControl13.BackColor
             Me.LabelControl14.Text = ""
+            Me.LabelControl14.Tag = Nothing
+            Me.SimpleButton3.Enabled = False
             'First find Guid for selected location
             For Each objLPLoc As no.medarbeideren.Resources.ResourceItem In _LPLocations
                 If objLPLoc.ResourceCaption = szLoc Then
@@ -1033,6 +1036,10 @@ log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().Dec
             szConnectionString = _LabsakConnectionstring
             If Len(szConnectionString) > 0 Then
 
+                ' Items are "30" to "120" in steps of 5, so CInt succeeds once something is
+                ' selected. It is read before the delete, so with no selection nothing is lost.
+                nTime = CInt(Me.ComboBox1.SelectedItem.ToString())
+
                 myConnection = New OleDbConnection(szConnectionString)
                 myConnection.Open()
 
@@ -1041,10 +1048,6 @@ log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().Dec
                 myCommand = New OleDbCommand(sqlString, myConnection)
                 myCommand.CommandText = sqlString
                 myCommand.ExecuteNonQuery()
-
-                ' Items are "30" to "120" in steps of 5, so CInt succeeds once something is
-                ' selected.
-                nTime = CInt(Me.ComboBox1.SelectedItem.ToString())
 
                 sqlString = "INSERT INTO tbTelsaLiaPlannerDefaultTimeLength (DefaultLength) VALUES(" & nTime & ")"
                 myCommand = New OleDbCommand(sqlString, myConnection)
@@ -1121,6 +1124,7 @@ log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().Dec
             Me.ListBoxControl3.Items.Clear()
             ' readData appends to these lists, so they are cleared first.
             Me.ListBoxControl1.Items.Clear()
+            Me.CheckedListBoxControl1.Items.Clear()
             readData(_UserName, _PassWord)
         Catch exc As Exception
             MsgBox("SimpleButton9_Click: " & exc.Message, MsgBoxStyle.Information)
