@@ -84,6 +84,17 @@ Public Class WorshipSetupTests
         Assert.True(Enumerable.Range(2, 6).All(Function(i) Page(i).PageEnabled))
     End Sub
 
+    ''' <summary>A failing church query is reported once, and the planner's lists still load.</summary>
+    <Fact>
+    Public Sub LogIn_WithAFailingChurchQuery_StillLoadsThePlannerLists()
+        Open(planSql:="DROP TABLE tbChurches")
+        LogIn("demo", "demo")
+        Assert.Single(_Answerer.Messages, Function(m) m.StartsWith("getLWLocations: "))
+        Assert.Equal({"Domkirken", "Kapellet"}, Items("ListBoxControl3"))
+        Assert.Empty(Items("ListBoxControl1"))
+        Assert.Equal("All", Find(Of ComboBox)("ComboBox2").SelectedItem)
+    End Sub
+
     ''' <summary>With several contexts and none saved the picker asks; switching later asks again and saves the new top organisation.</summary>
     <Fact>
     Public Sub Contexts_ArePickedAtLogInAndSwitched()
@@ -136,6 +147,12 @@ Public Class WorshipSetupTests
         Click(labels(1))
         Click("SimpleButton3")
         Assert.Equal(Kapellet & "|16711680|" & Konsert, Rows("LP SYNCH.MDB", "SELECT * FROM tbTelsaLiaPlannerColors WHERE LPLocationGuid='" & Kapellet & "'"))
+        ' Another location saves nothing until one of its labels is picked.
+        Dim saved As String = Rows("LP SYNCH.MDB", "SELECT * FROM tbTelsaLiaPlannerColors")
+        Find(Of ListBoxControl)("ListBoxControl1").SelectedItem = "Domkirken"
+        Assert.False(Find(Of SimpleButton)("SimpleButton3").Enabled)
+        Click("SimpleButton3")
+        Assert.Equal(saved, Rows("LP SYNCH.MDB", "SELECT * FROM tbTelsaLiaPlannerColors"))
     End Sub
 
     <Fact>
@@ -145,6 +162,12 @@ Public Class WorshipSetupTests
         ShowPage(4)
         Dim minutes = Find(Of ComboBox)("ComboBox1")
         Assert.Equal("70", minutes.SelectedItem)
+        ' With no length chosen the saved one stays.
+        minutes.SelectedIndex = -1
+        Click("SimpleButton4")
+        Assert.Equal("70", Rows("LP SYNCH.MDB", "SELECT DefaultLength FROM tbTelsaLiaPlannerDefaultTimeLength"))
+        Assert.Single(_Answerer.Messages)
+        _Answerer.Messages.Clear()
         minutes.SelectedItem = "90"
         Click("SimpleButton4")
         Assert.Equal("90", Rows("LP SYNCH.MDB", "SELECT DefaultLength FROM tbTelsaLiaPlannerDefaultTimeLength"))
@@ -236,6 +259,10 @@ Public Class WorshipSetupTests
         LogIn("demo", "demo")
         ShowPage(6)
         Dim grid = Find(Of DataGridView)("DataGridView1")
+        grid.ClearSelection()
+        Click("SimpleButton10")
+        Assert.Equal(2, grid.Rows.Count)
+        _Answerer.Messages.Clear()
         grid.Rows(1).Selected = True
         Click("SimpleButton10")
         Assert.Equal({"Are you sure you want to delete this user link?"}, _Answerer.Messages)

@@ -55,7 +55,7 @@ Partial Public Class XtraFormMain
                         If log.IsDebugEnabled Then log.Debug("XtraFormMain.resolveLWIniPath: Exception reading LocalMachine. ACCESS = True")
                     End Try
                 End If
-                regKey.Close()
+                If regKey IsNot Nothing Then regKey.Close()
                 ' LastRunPath is joined to the file name with no separator, so the stored value
                 ' must end in a backslash. For example, C:\LW\ becomes C:\LW\TELSALIA.INI.
                 If (Len(LWIniPath)) > 0 Then LWIniPath = LWIniPath & "TELSALIA.INI"
@@ -78,7 +78,7 @@ Partial Public Class XtraFormMain
                     LWIniPath = regKey.GetValue("LastRunPath")
                     If log.IsDebugEnabled Then log.Debug("XtraFormMain.resolveLWIniPath: Returned LocalMachine: '" + LWIniPath + "'")
                 End If
-                regKey.Close()
+                If regKey IsNot Nothing Then regKey.Close()
                 If (Len(LWIniPath)) > 0 Then LWIniPath = LWIniPath & "TELSALIA.INI"
                 If log.IsDebugEnabled Then log.Debug("XtraFormMain.resolveLWIniPath SQL version: Full LWIniPath returned: '" + LWIniPath + "'")
                 ret = LWIniPath
@@ -350,13 +350,13 @@ Partial Public Class XtraFormMain
 
 
     ''' <summary>
-    ''' Returns Nothing after a message box if the planner service call fails.
+    ''' Returns an empty list after a message box if the planner service call fails.
     ''' </summary>
     Private Function getLPContacts(ByVal UserName As String, PassWord As String) As ResourceItem()
         ' Collects all Resources for a given GUID agreed to
         Dim items As ResourceItem()
         Dim resourceService As New ResourcesService
-        items = Nothing
+        items = New ResourceItem() {}
 
         Try
             resourceService.Url = _PlannerResourcesURL
@@ -370,15 +370,14 @@ Partial Public Class XtraFormMain
     End Function
 
     ''' <summary>
-    ''' Returns Nothing after a message box if the query fails. Callers that loop over the result
-    ''' must allow for this.
+    ''' Returns an empty list after a message box if the query fails.
     ''' </summary>
     Private Function getLWMinisters(ByVal ConnectionString As String) As List(Of LWMinister)
         ' Collect all TELSALIA Ministers, many Services, many Locations
         Dim dat As New DataSet
         Dim tmplist As New List(Of LWMinister)
         Const sqlselst As String = "SELECT * FROM tbStaff ORDER BY LastName"
-        getLWMinisters = Nothing
+        getLWMinisters = New List(Of LWMinister)
 
         Try
             Dim connection As New OleDbConnection(ConnectionString)
@@ -407,12 +406,13 @@ Partial Public Class XtraFormMain
     End Function
 
     ''' <summary>
-    ''' Returns the church names sorted by Name, or Nothing after a message box if the query fails.
+    ''' Returns the church names sorted by Name, or an empty list after a message box if the query
+    ''' fails.
     ''' </summary>
     Private Function getLWLocations(ByVal ConnectionString As String) As List(Of String)
         ' LaborWorship Locations
         Dim dat As New DataSet
-        Dim tmplist As List(Of String) = Nothing
+        Dim tmplist As New List(Of String)
         Const sqlselst As String = "SELECT * FROM tbChurches ORDER BY Name"
 
         Try
@@ -431,17 +431,18 @@ Partial Public Class XtraFormMain
         Catch ex As Exception
             MsgBox("getLWLocations: " & ex.Message)
         End Try
+        Return tmplist
 
     End Function
 
     ''' <summary>
-    ''' Returns Nothing after a message box if the planner service call fails.
+    ''' Returns an empty list after a message box if the planner service call fails.
     ''' </summary>
     Private Function getLPLocations(ByVal UserName As String, PassWord As String) As ResourceItem()
         ' Collects all Resources for a given GUI Agreed to
         Try
             Dim items As ResourceItem()
-            getLPLocations = Nothing
+            getLPLocations = New ResourceItem() {}
             Dim resourceService As New ResourcesService
             resourceService.Url = _PlannerResourcesURL
             items = resourceService.GetUsersLocations(UserName, PassWord, _ApplicationGUD, _PlannerUserGUID)
@@ -499,6 +500,9 @@ Partial Public Class XtraFormMain
             ' left from the previous selection never stays when the new location has none.
             LabelControl14.BackColor = LabelControl13.BackColor
             LabelControl14.Text = ""
+            ' Saving waits for a label of this location to be picked.
+            LabelControl14.Tag = Nothing
+            SimpleButton3.Enabled = False
             For Each cRsrc In _LPLocations
                 If cRsrc.ResourceCaption = sSelectedText Then
                     cLS = Nothing
@@ -564,6 +568,7 @@ Partial Public Class XtraFormMain
     ''' </summary>
     Private Function LabelColor(ByVal sLocation As String) As Integer
         ' Collect the schedule label color for this locaiton
+        Dim connection As OleDbConnection = Nothing
         Try
 
 
@@ -573,7 +578,7 @@ Partial Public Class XtraFormMain
 
             connectionString = getLPConnectionString()
             If Len(connectionString) > 0 Then
-                Dim connection As New OleDbConnection(connectionString)
+                connection = New OleDbConnection(connectionString)
                 connection.Open()
                 For Each colorGuid In _LPLocations
                     If colorGuid.ResourceCaption = sLocation Then
@@ -597,6 +602,8 @@ Partial Public Class XtraFormMain
 
         Catch ex As Exception
             MsgBox("LabelColor: " & ex.Message)
+        Finally
+            If connection IsNot Nothing Then connection.Close()
         End Try
 
 

@@ -107,6 +107,7 @@ Partial Public Class XtraFormMain
     Private Sub SimpleButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton3.Click
         Dim LabelColor As Integer
         Dim oLocation As ResourceItem
+        Dim dbcnLP As OleDbConnection = Nothing
         Try
             Dim szPlannerConnection As String = getLPConnectionString()
             If Len(szPlannerConnection) > 0 Then
@@ -114,7 +115,7 @@ Partial Public Class XtraFormMain
                 Dim szSelectedLWLocation As String = ListBoxControl1.SelectedItem.ToString
                 '-- this is a ZalnoTia LOCATION ID that will set here
 
-                Dim dbcnLP As New OleDbConnection(szPlannerConnection)
+                dbcnLP = New OleDbConnection(szPlannerConnection)
                 dbcnLP.Open()
 
                 ' Delete-then-insert leaves at most one colour row per location guid from this
@@ -156,6 +157,8 @@ Partial Public Class XtraFormMain
             End If
         Catch ex As Exception
             MsgBox("SimpleButton3_Click: " & ex.Message)
+        Finally
+            If dbcnLP IsNot Nothing Then dbcnLP.Close()
         End Try
 
     End Sub
@@ -190,10 +193,10 @@ Partial Public Class XtraFormMain
     End Sub
 
     Private Function SaveSynchState(ByVal SynchState As Boolean) As Boolean
+        Dim dbcn As OleDbConnection = Nothing
         Try
 
             Dim dbcmd As OleDbCommand
-            Dim dbcn As OleDbConnection
             Dim strConn As String = String.Empty
 
             If _VersionIsSQL Then
@@ -240,14 +243,16 @@ Partial Public Class XtraFormMain
 
         Catch ex As Exception
             MsgBox("SaveSynchState: " & ex.Message)
+        Finally
+            If dbcn IsNot Nothing Then dbcn.Close()
         End Try
     End Function
 
     Private Sub SaveLWSetting(ByVal szOptionName As String, ByVal sSetting As String)
+        Dim dbcn As OleDbConnection = Nothing
         Try
 
             Dim dbcmd As OleDbCommand
-            Dim dbcn As OleDbConnection
             Dim strConn As String = String.Empty
             If _VersionIsSQL Then
                 strConn = _SQLConnectionString
@@ -293,6 +298,8 @@ Partial Public Class XtraFormMain
             End If
         Catch ex As Exception
             MsgBox("SaveLWSetting: " & ex.Message)
+        Finally
+            If dbcn IsNot Nothing Then dbcn.Close()
         End Try
     End Sub
     ''' <summary>
@@ -300,9 +307,9 @@ Partial Public Class XtraFormMain
     ''' False.
     ''' </summary>
     Private Function SaveLWOption(ByVal OptionValue As Boolean, ByVal szOptionName As String) As Boolean
+        Dim dbcn As OleDbConnection = Nothing
         Try
             Dim dbcmd As OleDbCommand
-            Dim dbcn As OleDbConnection
             Dim strConn As String = String.Empty
             If _VersionIsSQL Then
                 strConn = _SQLConnectionString
@@ -344,6 +351,8 @@ Partial Public Class XtraFormMain
             SaveLWOption = OptionValue
         Catch ex As Exception
             MsgBox("SaveLWOption: " & ex.Message)
+        Finally
+            If dbcn IsNot Nothing Then dbcn.Close()
         End Try
     End Function
 
@@ -535,6 +544,10 @@ Partial Public Class XtraFormMain
             Dim szPlannerConnection As String = getLPConnectionString()
             If Len(szPlannerConnection) > 0 Then
 
+                ' The selected text is converted to Integer implicitly. A non-numeric item, or none,
+                ' throws into the message box before anything is deleted.
+                iTimeLength = ComboBox1.SelectedItem.ToString
+
                 Dim dbcnLP As New OleDbConnection(szPlannerConnection)
                 dbcnLP.Open()
 
@@ -553,9 +566,6 @@ Partial Public Class XtraFormMain
                 dbcmds.CommandText = sql
                 dbcmds.ExecuteNonQuery()
 
-                ' The selected text is converted to Integer implicitly. A non-numeric item throws
-                ' into the message box.
-                iTimeLength = ComboBox1.SelectedItem.ToString
                 sql = "INSERT INTO tbTelsaLiaPlannerDefaultTimeLength (DefaultLength) VALUES(" & iTimeLength & ")"
                 dbcmds = New OleDbCommand(sql, dbcnLP)
                 dbcmds.CommandText = sql
@@ -592,6 +602,7 @@ Partial Public Class XtraFormMain
         dbcmd = New OleDbCommand(sql, dbcnLP)
         dbcmd.CommandText = sql
         dbcmd.ExecuteNonQuery()
+        dbcnLP.Close()
         DeleteUserLink = True
 
     End Function

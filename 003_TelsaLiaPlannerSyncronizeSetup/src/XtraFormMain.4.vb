@@ -127,9 +127,9 @@ Partial Public Class XtraFormMain
         Dim iResult As Integer
         Dim iUserLinkToDelete As Integer
         iResult = MsgBox("Are you sure you want to delete this user link?", vbOKCancel)
-        ' MsgBox returns 1 for OK, so Cancel leaves the link in place. The user grid is reloaded
-        ' after the delete.
-        If iResult = 1 Then
+        ' MsgBox returns 1 for OK, so Cancel, or no selected row, leaves the links in place. The
+        ' user grid is reloaded after the delete.
+        If iResult = 1 AndAlso DataGridView1.SelectedRows.Count > 0 Then
             ' delete link
             iUserLinkToDelete = DataGridView1.SelectedRows(0).Cells(0).Value
             DeleteUserLink(iUserLinkToDelete)
@@ -284,8 +284,8 @@ Partial Public Class XtraFormMain
             MsgBox("No doubles found...")
             ' Errors from clearing are ignored so that the remaining grids still load.
             Try
-                DataGridView3.Rows.Clear()
-                DataGridView4.Rows.Clear()
+                DataGridView3.DataSource = Nothing
+                DataGridView4.DataSource = Nothing
             Catch ex As Exception
 
             End Try
@@ -297,7 +297,7 @@ Partial Public Class XtraFormMain
             DataGridView5.DataSource = dt
         Else
             Try
-                DataGridView5.Rows.Clear()
+                DataGridView5.DataSource = Nothing
             Catch ex As Exception
 
             End Try
@@ -430,7 +430,7 @@ Partial Public Class XtraFormMain
             ' instead. Every action not yet marked successful is marked successful.
             sql2 = "UPDATE tbTelsaLiaPlannerActions SET Success = " & CBool(True) & " WHERE Success=" & CBool(False)
         End If
-        Dim oConnectionLP As OleDbConnection
+        Dim oConnectionLP As OleDbConnection = Nothing
         Dim oUpdateCmd99 As OleDbCommand
 
         Try
@@ -442,6 +442,8 @@ Partial Public Class XtraFormMain
             oConnectionLP.Close()
         Catch ex As Exception
             MsgBox("Error: " & ex.Message)
+        Finally
+            If oConnectionLP IsNot Nothing Then oConnectionLP.Close()
         End Try
     End Sub
     Private Sub SimpleButton11_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles SimpleButton11.Click

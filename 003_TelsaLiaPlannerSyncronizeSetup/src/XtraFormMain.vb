@@ -228,6 +228,7 @@ Partial Public Class XtraFormMain
                 MsgBox("Error in resolveContext: " & ex.Message)
             End Try
         End If
+        oFSelectContext.Dispose()
         Return bResolved
     End Function
 
@@ -363,6 +364,7 @@ Partial Public Class XtraFormMain
         Try
             srKey = Registry.CurrentUser.OpenSubKey("Software\Fenlatia Data AS\TelsaLia Worship\Settings\Databases", False)
             szConnectTo = srKey.GetValue("ConnectTo")
+            srKey.Close()
             If log.IsDebugEnabled Then log.Debug("Returned ConnectTo from CurrentUser: '" & szConnectTo & "'")
         Catch ex As Exception
             If log.IsDebugEnabled Then log.Debug("Exception in VersionIsSQL: " & ex.Message & vbCrLf _
