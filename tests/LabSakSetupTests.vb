@@ -65,6 +65,16 @@ Public Class LabSakSetupTests
         Assert.True(Page(2).PageEnabled AndAlso Page(3).PageEnabled AndAlso Page(4).PageEnabled)
     End Sub
 
+    ''' <summary>A failing group query is reported once, and the planner's groups still load.</summary>
+    <Fact>
+    Public Sub LogIn_WithAFailingGroupQuery_StillLoadsThePlannerGroups()
+        Open(Sample & "; DROP TABLE tbUtvalg")
+        LogIn("demo", "demo")
+        Assert.Single(_Answerer.Messages, Function(m) m.StartsWith("getLSGroups: "))
+        Assert.Equal({"Barnekor"}, Items("ListBoxControl4"))
+        Assert.True(Page(2).PageEnabled)
+    End Sub
+
     <Fact>
     Public Sub MatchingLocation_ShowsItsLabelsAndSavesThePickedOne()
         Open(Sample)

@@ -459,8 +459,8 @@ log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().Dec
                 Me.ListBoxControl2.Items.Add(szLoc)
             Next
 
-            ' getLPLocations returns Nothing after showing its own message. The For Each below
-            ' then throws, so a failed online call shows two messages.
+            ' getLPLocations returns an empty list after showing its own message, so a failed
+            ' online call leaves the location lists empty.
             _LPLocations = getLPLocations(UserName, PassWord)
             For Each objLPLoc As no.medarbeideren.Resources.ResourceItem In _LPLocations
                 Me.ListBoxControl3.Items.Add(objLPLoc.ResourceCaption)
@@ -496,12 +496,12 @@ log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().Dec
 
 #Region " Activate Synchronizing "
     ''' <summary>
-    ''' Returns the Navn column sorted by name, or Nothing after a message if the query fails.
-    ''' Callers iterate the result directly.
+    ''' Returns the Navn column sorted by name, or an empty list after a message if the query
+    ''' fails. Callers iterate the result directly.
     ''' </summary>
     Private Function getLSGroups(ByVal ConnectionString As String) As List(Of String)
         Dim myDataset As New DataSet
-        Dim alLSLocations As List(Of String) = Nothing
+        Dim alLSLocations As New List(Of String)
 
         Try
             Dim alTemp As New List(Of String)
@@ -529,12 +529,12 @@ log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().Dec
     End Function
 
     ''' <summary>
-    ''' Returns the Navn column sorted by name, or Nothing after a message if the query fails.
-    ''' Callers iterate the result directly.
+    ''' Returns the Navn column sorted by name, or an empty list after a message if the query
+    ''' fails. Callers iterate the result directly.
     ''' </summary>
     Private Function getLSLocations(ByVal ConnectionString As String) As List(Of String)
         Dim myDataset As New DataSet
-        Dim alLSLocations As List(Of String) = Nothing
+        Dim alLSLocations As New List(Of String)
 
         Try
             Dim alTemp As New List(Of String)
@@ -562,11 +562,11 @@ log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().Dec
     End Function
 
     ''' <summary>
-    ''' Returns Nothing after a message on any service error. The service URL is the one set by
+    ''' Returns an empty list after a message on any service error. The service URL is the one set by
     ''' resolveDNS.
     ''' </summary>
     Private Function getLPLocations(ByVal UserName As String, ByVal PassWord As String) As no.medarbeideren.Resources.ResourceItem()
-        Dim objReturn() As no.medarbeideren.Resources.ResourceItem = Nothing
+        Dim objReturn() As no.medarbeideren.Resources.ResourceItem = {}
         Try
             Dim objres() As no.medarbeideren.Resources.ResourceItem
             Dim ws As New no.medarbeideren.Resources.ResourcesService
@@ -581,7 +581,7 @@ log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().Dec
     End Function
 
     Private Function getLPGroups(ByVal UserName As String, ByVal PassWord As String) As no.medarbeideren.Resources.ResourceItem()
-        Dim objReturn() As no.medarbeideren.Resources.ResourceItem = Nothing
+        Dim objReturn() As no.medarbeideren.Resources.ResourceItem = {}
         Try
             Dim objres() As no.medarbeideren.Resources.ResourceItem
             Dim ws As New no.medarbeideren.Resources.ResourcesService
