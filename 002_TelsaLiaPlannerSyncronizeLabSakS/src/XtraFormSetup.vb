@@ -562,8 +562,8 @@ log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().Dec
     End Function
 
     ''' <summary>
-    ''' Returns an empty list after a message on any service error. The service URL is the one set by
-    ''' resolveDNS.
+    ''' Returns an empty list after a message on any service error. The service URL is the one set
+    ''' by resolveDNS.
     ''' </summary>
     Private Function getLPLocations(ByVal UserName As String, ByVal PassWord As String) As no.medarbeideren.Resources.ResourceItem()
         Dim objReturn() As no.medarbeideren.Resources.ResourceItem = {}
