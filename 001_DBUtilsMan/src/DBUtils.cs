@@ -27,8 +27,7 @@ namespace DBUtilsMan
 
 		public IDataParameter CreateParameter(string name, object value)
 		{
-			IDataParameter p = m_MSSql ? (IDataParameter)new SqlParameter(name, value) : new OleDbParameter(name, value);
-			return p;
+			return m_MSSql ? (IDataParameter)new SqlParameter(name, value) : new OleDbParameter(name, value);
 		}
 
 		private IDataAdapter GetAdapter(IDbCommand command)
@@ -51,7 +50,7 @@ namespace DBUtilsMan
 					cmd.CommandText = sql;
 					foreach (var p in parameters)
 						cmd.Parameters.Add(p);
-					var adapter = new OleDbDataAdapter((OleDbCommand)cmd);
+					var adapter = new OleDbDataAdapter(cmd);
 					ds = new DataSet();
 					adapter.Fill(ds);
 				}
