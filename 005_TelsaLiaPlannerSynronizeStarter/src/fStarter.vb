@@ -27,11 +27,11 @@ Public Class fStarter
             ' constants to match.
             Select Case UCase(My.Application.SyncSession.ProductGuid.ToString())
                 Case LABWORSHIP_PRODUCTID
-                    NotifyIcon1.Text = My.Resources.UIResources.String4
+                    NotifyIcon1.Text = My.Resources.UIResources.WorshipTrayText
                 Case LABSAK_PRODUCTID
                     NotifyIcon1.Text = "TelsaLia Saksbehandler synkroniserer med Medarbeideren"
                 Case Else
-                    NotifyIcon1.Text = My.Resources.UIResources.String5
+                    NotifyIcon1.Text = My.Resources.UIResources.TrayText
             End Select
 
             Dim sync As TelsaLia.Planner.Syncronize.TelsaLiaPlannerSyncronize = New TelsaLia.Planner.Syncronize.TelsaLiaPlannerSyncronize(My.Application.SyncSession)
@@ -42,8 +42,8 @@ Public Class fStarter
 
                 Select Case UCase(My.Application.SyncSession.ProductGuid.ToString())
                     Case LABWORSHIP_PRODUCTID
-                        NotifyIcon1.BalloonTipText = My.Resources.UIResources.String6
-                        NotifyIcon1.BalloonTipTitle = My.Resources.UIResources.String7
+                        NotifyIcon1.BalloonTipText = My.Resources.UIResources.WorshipBalloonText
+                        NotifyIcon1.BalloonTipTitle = My.Resources.UIResources.BalloonTitle
                         NotifyIcon1.ShowBalloonTip(1000)
                     Case LABSAK_PRODUCTID
                         NotifyIcon1.BalloonTipText = "TelsaLia Saksbehandler synkroniserer med Medarbeideren, du kan fortsette å arbeide."
@@ -62,7 +62,7 @@ Public Class fStarter
                             Case LABSAK_PRODUCTID
                                 MsgBox("Ett eller flere møter har blitt oppdatert med nytt møtetidspunkt fra Medarbeideren.", MsgBoxStyle.Information)
                             Case LABWORSHIP_PRODUCTID
-                                MsgBox(My.Resources.UIResources.String8, MsgBoxStyle.Information)
+                                MsgBox(My.Resources.UIResources.WorshipEventsChanged, MsgBoxStyle.Information)
 
                         End Select
                     End If
@@ -91,21 +91,21 @@ Public Class fStarter
         Try
             Select Case _IconNow
                 Case 0
-                    NotifyIcon1.Icon = My.Resources.mcres0
+                    NotifyIcon1.Icon = My.Resources.SyncIcon0
                 Case 1
-                    NotifyIcon1.Icon = My.Resources.mcres1
+                    NotifyIcon1.Icon = My.Resources.SyncIcon1
                 Case 2
-                    NotifyIcon1.Icon = My.Resources.mcres2
+                    NotifyIcon1.Icon = My.Resources.SyncIcon2
                 Case 3
-                    NotifyIcon1.Icon = My.Resources.mcres3
+                    NotifyIcon1.Icon = My.Resources.SyncIcon3
                 Case 4
-                    NotifyIcon1.Icon = My.Resources.mcres4
+                    NotifyIcon1.Icon = My.Resources.SyncIcon4
                 Case 5
-                    NotifyIcon1.Icon = My.Resources.mcres5
+                    NotifyIcon1.Icon = My.Resources.SyncIcon5
                 Case 6
-                    NotifyIcon1.Icon = My.Resources.mcres6
+                    NotifyIcon1.Icon = My.Resources.SyncIcon6
                 Case 7
-                    NotifyIcon1.Icon = My.Resources.mcres7
+                    NotifyIcon1.Icon = My.Resources.SyncIcon7
 
             End Select
         Catch ex As Exception

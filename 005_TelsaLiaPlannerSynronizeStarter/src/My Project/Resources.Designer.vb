@@ -23,51 +23,51 @@ Namespace My.Resources
             End Get
         End Property
         
-        Friend ReadOnly Property mcres0() As System.Drawing.Icon
+        Friend ReadOnly Property SyncIcon0() As System.Drawing.Icon
             Get
-                Return CType(ResourceManager.GetObject("mcres0"), System.Drawing.Icon)
+                Return CType(ResourceManager.GetObject("SyncIcon0"), System.Drawing.Icon)
             End Get
         End Property
         
-        Friend ReadOnly Property mcres1() As System.Drawing.Icon
+        Friend ReadOnly Property SyncIcon1() As System.Drawing.Icon
             Get
-                Return CType(ResourceManager.GetObject("mcres1"), System.Drawing.Icon)
+                Return CType(ResourceManager.GetObject("SyncIcon1"), System.Drawing.Icon)
             End Get
         End Property
         
-        Friend ReadOnly Property mcres2() As System.Drawing.Icon
+        Friend ReadOnly Property SyncIcon2() As System.Drawing.Icon
             Get
-                Return CType(ResourceManager.GetObject("mcres2"), System.Drawing.Icon)
+                Return CType(ResourceManager.GetObject("SyncIcon2"), System.Drawing.Icon)
             End Get
         End Property
         
-        Friend ReadOnly Property mcres3() As System.Drawing.Icon
+        Friend ReadOnly Property SyncIcon3() As System.Drawing.Icon
             Get
-                Return CType(ResourceManager.GetObject("mcres3"), System.Drawing.Icon)
+                Return CType(ResourceManager.GetObject("SyncIcon3"), System.Drawing.Icon)
             End Get
         End Property
         
-        Friend ReadOnly Property mcres4() As System.Drawing.Icon
+        Friend ReadOnly Property SyncIcon4() As System.Drawing.Icon
             Get
-                Return CType(ResourceManager.GetObject("mcres4"), System.Drawing.Icon)
+                Return CType(ResourceManager.GetObject("SyncIcon4"), System.Drawing.Icon)
             End Get
         End Property
         
-        Friend ReadOnly Property mcres5() As System.Drawing.Icon
+        Friend ReadOnly Property SyncIcon5() As System.Drawing.Icon
             Get
-                Return CType(ResourceManager.GetObject("mcres5"), System.Drawing.Icon)
+                Return CType(ResourceManager.GetObject("SyncIcon5"), System.Drawing.Icon)
             End Get
         End Property
         
-        Friend ReadOnly Property mcres6() As System.Drawing.Icon
+        Friend ReadOnly Property SyncIcon6() As System.Drawing.Icon
             Get
-                Return CType(ResourceManager.GetObject("mcres6"), System.Drawing.Icon)
+                Return CType(ResourceManager.GetObject("SyncIcon6"), System.Drawing.Icon)
             End Get
         End Property
         
-        Friend ReadOnly Property mcres7() As System.Drawing.Icon
+        Friend ReadOnly Property SyncIcon7() As System.Drawing.Icon
             Get
-                Return CType(ResourceManager.GetObject("mcres7"), System.Drawing.Icon)
+                Return CType(ResourceManager.GetObject("SyncIcon7"), System.Drawing.Icon)
             End Get
         End Property
     End Module

@@ -33,51 +33,51 @@ Namespace My.Resources
             End Set
         End Property
         
-        Friend Shared ReadOnly Property String1() As String
+        Friend Shared ReadOnly Property MissingArguments() As String
             Get
-                Return ResourceManager.GetString("String1", resourceCulture)
+                Return ResourceManager.GetString("MissingArguments", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String2() As String
+        Friend Shared ReadOnly Property TooFewArguments() As String
             Get
-                Return ResourceManager.GetString("String2", resourceCulture)
+                Return ResourceManager.GetString("TooFewArguments", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String3() As String
+        Friend Shared ReadOnly Property UnknownProduct() As String
             Get
-                Return ResourceManager.GetString("String3", resourceCulture)
+                Return ResourceManager.GetString("UnknownProduct", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String4() As String
+        Friend Shared ReadOnly Property WorshipTrayText() As String
             Get
-                Return ResourceManager.GetString("String4", resourceCulture)
+                Return ResourceManager.GetString("WorshipTrayText", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String5() As String
+        Friend Shared ReadOnly Property TrayText() As String
             Get
-                Return ResourceManager.GetString("String5", resourceCulture)
+                Return ResourceManager.GetString("TrayText", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String6() As String
+        Friend Shared ReadOnly Property WorshipBalloonText() As String
             Get
-                Return ResourceManager.GetString("String6", resourceCulture)
+                Return ResourceManager.GetString("WorshipBalloonText", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String7() As String
+        Friend Shared ReadOnly Property BalloonTitle() As String
             Get
-                Return ResourceManager.GetString("String7", resourceCulture)
+                Return ResourceManager.GetString("BalloonTitle", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String8() As String
+        Friend Shared ReadOnly Property WorshipEventsChanged() As String
             Get
-                Return ResourceManager.GetString("String8", resourceCulture)
+                Return ResourceManager.GetString("WorshipEventsChanged", resourceCulture)
             End Get
         End Property
     End Class

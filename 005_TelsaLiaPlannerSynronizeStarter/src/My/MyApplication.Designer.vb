@@ -32,63 +32,61 @@ Namespace My
                 My.Resources.UIResources.Culture = System.Threading.Thread.CurrentThread.CurrentCulture
 
                 If e.CommandLine.Count = 0 Then
-                    MsgBox(My.Resources.UIResources.String1, vbExclamation)
-                    e.Cancel = 1
+                    MsgBox(My.Resources.UIResources.MissingArguments, vbExclamation)
+                    e.Cancel = True
 
                 Else
 
-                    Select Case UCase(e.CommandLine(0).ToString())
+                    Select Case UCase(e.CommandLine(0))
                         Case Global.TelsaLia.Planner.Synronize.Starter.fStarter.LABWORSHIP_PRODUCTID
                             If (e.CommandLine.Count < 5) Then
-                                MsgBox(My.Resources.UIResources.String2, vbExclamation)
-                                e.Cancel = 1
+                                MsgBox(My.Resources.UIResources.TooFewArguments, vbExclamation)
+                                e.Cancel = True
                             Else
                                 Dim s = New TelsaLia.Planner.Syncronize.LWSession
 
                                 With s
-                                    .ConnectionString = e.CommandLine(1).ToString()
-                                    .LWIniFile = e.CommandLine(4).ToString()
+                                    .ConnectionString = e.CommandLine(1)
+                                    .LWIniFile = e.CommandLine(4)
 
-                                    Dim guid As New System.Guid("{" & e.CommandLine(0).ToString() & "}")
-                                    .ProductGuid = guid
+                                    .ProductGuid = New System.Guid("{" & e.CommandLine(0) & "}")
 
                                     .UserID = CInt(e.CommandLine(2))
-                                    .UserName = e.CommandLine(3).ToString()
+                                    .UserName = e.CommandLine(3)
                                 End With
 
                           
                                 _SyncSession = s
                             End If
 
-                        Case UCase(Global.TelsaLia.Planner.Synronize.Starter.fStarter.LABSAK_PRODUCTID)
+                        Case Global.TelsaLia.Planner.Synronize.Starter.fStarter.LABSAK_PRODUCTID
                             If (e.CommandLine.Count < 4) Then
                                 MsgBox("Forventet flere argumenter i commandline.", vbExclamation)
-                                e.Cancel = 1
+                                e.Cancel = True
                             Else
                                 Dim s = New TelsaLia.Planner.Syncronize.LWSession
 
                                 With s
-                                    .ConnectionString = e.CommandLine(1).ToString()
-                                    Dim guid As New System.Guid(e.CommandLine(0).ToString())
-                                    .ProductGuid = guid
+                                    .ConnectionString = e.CommandLine(1)
+                                    .ProductGuid = New System.Guid(e.CommandLine(0))
 
                                     .UserID = CInt(e.CommandLine(2))
-                                    .UserName = e.CommandLine(3).ToString()
+                                    .UserName = e.CommandLine(3)
                                 End With
                               
                                 _SyncSession = s
 
                             End If
                         Case Else
-                            MsgBox(My.Resources.UIResources.String3 & " " & e.CommandLine(0).ToString(), vbExclamation)
-                            e.Cancel = 1
+                            MsgBox(My.Resources.UIResources.UnknownProduct & " " & e.CommandLine(0), vbExclamation)
+                            e.Cancel = True
                     End Select
 
                 End If
 
             Catch ex As Exception
                 MsgBox("MyApplication_Startup: " & ex.Message)
-                e.Cancel = 1
+                e.Cancel = True
             End Try
         End Sub
     End Class
