@@ -477,13 +477,13 @@ log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().Dec
 
             'read Labsak location groups, used when saving calendarItems
             _LSUtvalg = getLSGroups(szConnectionString)
-            For Each szLoc As String In _LSUtvalg
-                Me.ListBoxControl5.Items.Add(szLoc)
+            For Each szGroup As String In _LSUtvalg
+                Me.ListBoxControl5.Items.Add(szGroup)
             Next
 
             _LPGroups = getLPGroups(UserName, PassWord)
-            For Each objLPLoc As no.medarbeideren.Resources.ResourceItem In _LPGroups
-                Me.ListBoxControl4.Items.Add(objLPLoc.ResourceCaption)
+            For Each objLPGroup As no.medarbeideren.Resources.ResourceItem In _LPGroups
+                Me.ListBoxControl4.Items.Add(objLPGroup.ResourceCaption)
             Next
 
             _LPOrganisations = getLPOrganizations(UserName, PassWord)
@@ -501,7 +501,7 @@ log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().Dec
     ''' </summary>
     Private Function getLSGroups(ByVal ConnectionString As String) As List(Of String)
         Dim myDataset As New DataSet
-        Dim alLSLocations As New List(Of String)
+        Dim alLSGroups As New List(Of String)
 
         Try
             Dim alTemp As New List(Of String)
@@ -519,11 +519,11 @@ log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().Dec
                 alTemp.Add(objrecord.Item("Navn"))
             Next
             objcon.Close()
-            alLSLocations = alTemp
+            alLSGroups = alTemp
         Catch objExc As Exception
             MsgBox("getLSGroups: " & objExc.Message)
         Finally
-            getLSGroups = alLSLocations
+            getLSGroups = alLSGroups
 
         End Try
     End Function
@@ -953,14 +953,14 @@ log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().Dec
     Private Sub SimpleButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton6.Click
         Try
             Dim objitem As Object
-            Dim objLPLoc As no.medarbeideren.Resources.ResourceItem
+            Dim objLPGroup As no.medarbeideren.Resources.ResourceItem
 
             Me.ListBoxControl4.Items.Clear()
             For Each objitem In Me.ListBoxControl5.Items
-                For Each objLPLoc In _LPGroups
+                For Each objLPGroup In _LPGroups
                     ' This is an exact, case-sensitive caption match, unlike the location match in
                     ' readData, which ignores case.
-                    If objLPLoc.ResourceCaption = objitem Then
+                    If objLPGroup.ResourceCaption = objitem Then
                         Me.ListBoxControl4.Items.Add(objitem)
                         Exit For
                     End If
@@ -1081,18 +1081,18 @@ log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().Dec
 
     Private Sub SimpleButton8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton8.Click
         Try
-            Dim objLPLoc As no.medarbeideren.Resources.ResourceItem
-            Dim szLoc As String
+            Dim objLPGroup As no.medarbeideren.Resources.ResourceItem
+            Dim szGroup As String
 
             Me.ListBoxControl4.Items.Clear()
             Me.ListBoxControl5.Items.Clear()
-            For Each szLoc In _LSUtvalg
-                Me.ListBoxControl5.Items.Add(szLoc)
+            For Each szGroup In _LSUtvalg
+                Me.ListBoxControl5.Items.Add(szGroup)
             Next
-            For Each objLPLoc In _LPGroups
+            For Each objLPGroup In _LPGroups
                 ' Online group captions are trimmed here but not in readData or
                 ' SimpleButton6_Click.
-                Me.ListBoxControl4.Items.Add(Trim(objLPLoc.ResourceCaption))
+                Me.ListBoxControl4.Items.Add(Trim(objLPGroup.ResourceCaption))
             Next
         Catch exc As Exception
             MsgBox("SimpleButton8_Click: " & exc.Message)
