@@ -622,17 +622,17 @@ log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().Dec
     End Sub
 
     Private Sub ListBoxControl1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListBoxControl1.SelectedIndexChanged
-        Dim objLPLocations As no.medarbeideren.Resources.ResourcesService = New no.medarbeideren.Resources.ResourcesService
+        Dim wsResources As no.medarbeideren.Resources.ResourcesService = New no.medarbeideren.Resources.ResourcesService
         Try
             ' The count test ends the handler before SelectedItem is read from an empty list.
             If Me.ListBoxControl1.Items.Count = 0 Then
                 Exit Sub
             End If
 
-            objLPLocations.Url = _PlannerResourcesURL
+            wsResources.Url = _PlannerResourcesURL
 
             Dim szLoc As String = Me.ListBoxControl1.SelectedItem.ToString()
-            Dim objrecord As Object
+            Dim objLPLabel As Object
             Dim objLabels() As no.medarbeideren.Resources.LabelSerialized
 
             Me.FlowLayoutPanel1.Controls.Clear()
@@ -648,27 +648,27 @@ log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().Dec
                     'Find labels for this location
                     objLabels = Nothing
                     Try
-                        objLabels = objLPLocations.GetLabels(Me._UserName, Me._PassWord, Me._ApplicationGud, objLPLoc.Organizationid)
+                        objLabels = wsResources.GetLabels(Me._UserName, Me._PassWord, Me._ApplicationGud, objLPLoc.Organizationid)
                     Catch exc As Exception
                         MsgBox("Exception in call Service.GetLabels: " & exc.Message & vbCrLf & "Location: " & szLoc & vbCrLf & "OrgGUID: " & objLPLoc.Organizationid.ToString, MsgBoxStyle.Critical)
                     End Try
                     If objLabels IsNot Nothing Then
-                        For Each objrecord In objLabels
-                            Dim nrow As New DevExpress.XtraEditors.LabelControl
-                            nrow.Text = " " & objrecord.labelcaption
-                            nrow.AutoSizeMode = DevExpress.XtraEditors.LabelAutoSizeMode.None
+                        For Each objLPLabel In objLabels
+                            Dim objNewLabel As New DevExpress.XtraEditors.LabelControl
+                            objNewLabel.Text = " " & objLPLabel.labelcaption
+                            objNewLabel.AutoSizeMode = DevExpress.XtraEditors.LabelAutoSizeMode.None
                             ' The colour arrives as an OLE colour integer. SimpleButton3_Click
                             ' stores it through ToWin32, and the lookup below compares through
                             ' ToOle. For a plain RGB colour all three give the same number; pure
                             ' red, for example, is 255 (0x0000FF, red in the low byte).
-                            nrow.BackColor = System.Drawing.ColorTranslator.FromOle(CType(objrecord.Color, Integer))
-                            nrow.Tag = objrecord.id.ToString
+                            objNewLabel.BackColor = System.Drawing.ColorTranslator.FromOle(CType(objLPLabel.Color, Integer))
+                            objNewLabel.Tag = objLPLabel.id.ToString
                             ' Each row is 30 pixels narrower than the panel, so two rows can never
                             ' fit side by side and the FlowLayoutPanel stacks them one per line.
-                            nrow.Width = Me.FlowLayoutPanel1.Width - 30
-                            nrow.Height = 20
-                            AddHandler nrow.Click, AddressOf LabelHandler
-                            Me.FlowLayoutPanel1.Controls.Add(nrow)
+                            objNewLabel.Width = Me.FlowLayoutPanel1.Width - 30
+                            objNewLabel.Height = 20
+                            AddHandler objNewLabel.Click, AddressOf LabelHandler
+                            Me.FlowLayoutPanel1.Controls.Add(objNewLabel)
                         Next
                         ' The search ends only when labels came back. If GetLabels failed, a later
                         ' location with the same caption is tried.
@@ -676,7 +676,7 @@ log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().Dec
                     End If
                 End If
             Next
-            'Find Labelcolor for selected period
+            'Find Labelcolor for selected location
             Dim nColor As Integer = LabelColor(szLoc)
 
             ' Zero means no saved colour, because LabelColor returns 0 when there is no row. A
@@ -741,9 +741,9 @@ log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().Dec
     ''' </summary>
     Private Sub LabelHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
-            Dim objController As DevExpress.XtraEditors.LabelControl
-            For Each objController In Me.FlowLayoutPanel1.Controls
-                objController.BorderStyle = DevExpress.XtraEditors.Controls.BorderStyles.Default
+            Dim objLabel As DevExpress.XtraEditors.LabelControl
+            For Each objLabel In Me.FlowLayoutPanel1.Controls
+                objLabel.BorderStyle = DevExpress.XtraEditors.Controls.BorderStyles.Default
             Next
 
             CType(sender, DevExpress.XtraEditors.LabelControl).BorderStyle = DevExpress.XtraEditors.Controls.BorderStyles.HotFlat
