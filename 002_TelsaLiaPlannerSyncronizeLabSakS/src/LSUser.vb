@@ -29,7 +29,7 @@ Public Class LSUsers
 
     Private Function readLSUsers() As Boolean
         ' *****************************************************************
-        ' Read LabSak Uses
+        ' Read LabSak Users
         ' *****************************************************************
 
         Try
@@ -39,7 +39,7 @@ Public Class LSUsers
             Dim sqlStr As String
             Dim scmd As OleDbCommand
             Dim da As OleDbDataAdapter
-            Dim ob As LSUser
+            Dim objUser As LSUser
 
             cn = New OleDbConnection(_ConString)
             sqlStr = "SELECT * FROM tbSlsUsers ORDER BY Name"
@@ -52,12 +52,12 @@ Public Class LSUsers
 
             If oDataSet.Tables(0).Rows.Count > 0 Then
                 For Each row As DataRow In oDataSet.Tables(0).Rows
-                    ob = New LSUser()
+                    objUser = New LSUser()
                     ' A null Id or Name makes the conversion throw; users already added stay
                     ' in the list, and the rest are dropped.
-                    ob.UserID = CInt(row("Id"))
-                    ob.UserName = CStr(row("Name"))
-                    lo_LSUsers.Add(ob)
+                    objUser.UserID = CInt(row("Id"))
+                    objUser.UserName = CStr(row("Name"))
+                    lo_LSUsers.Add(objUser)
                 Next
             End If
 

@@ -15,7 +15,7 @@ Public Class XtraFormSetup
     Private Shared log As log4net.ILog = _
 log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType)
 
-    Private _ApplicationGud As New Guid("B5E3521C-5FAE-4186-9871-7BF4C45AB4E2")
+    Private _ApplicationGuid As New Guid("B5E3521C-5FAE-4186-9871-7BF4C45AB4E2")
     Private _UserName As String
     Private _PassWord As String
     ''' <summary>
@@ -55,11 +55,11 @@ log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().Dec
     ''' throws on ToString and the function returns False.
     ''' </summary>
     Private Function ReadFlrAppSetting() As Boolean
-        Dim szDyre As String = String.Empty
+        Dim szFellesrd As String = String.Empty
 
         Try
-            szDyre = Configuration.ConfigurationManager.AppSettings("Fellesrd").ToString
-            ReadFlrAppSetting = (szDyre.ToUpper = "TRUE")
+            szFellesrd = Configuration.ConfigurationManager.AppSettings("Fellesrd").ToString
+            ReadFlrAppSetting = (szFellesrd.ToUpper = "TRUE")
         Catch exc As Exception
             If log.IsDebugEnabled Then
                 log.Debug("XtraFormSetup.ReadFlrAppSetting: " & exc.Message)
@@ -368,10 +368,10 @@ log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().Dec
         Dim szConnectionString As String
         szConnectionString = _LabsakConnectionstring
         Dim labsakConnection As New OleDbConnection(szConnectionString)
-        Dim izsqlString As String
+        Dim szsqlString As String
 
-        izsqlString = "SELECT [Value] FROM tbSettings WHERE [Key] = 'SynchWithTelsaLiaPlanner'"
-        Dim Command As OleDbCommand = New OleDbCommand(izsqlString, labsakConnection)
+        szsqlString = "SELECT [Value] FROM tbSettings WHERE [Key] = 'SynchWithTelsaLiaPlanner'"
+        Dim Command As OleDbCommand = New OleDbCommand(szsqlString, labsakConnection)
         Dim ldAdapter As OleDbDataAdapter = New OleDbDataAdapter(Command)
         Try
             ' Fill opens the connection itself when it is closed and closes it again afterwards.
@@ -403,10 +403,10 @@ log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().Dec
         Dim szConnectionString As String
         szConnectionString = _LabsakConnectionstring
         Dim labsakConnection As New OleDbConnection(szConnectionString)
-        Dim izsqlString As String
+        Dim szsqlString As String
 
-        izsqlString = "SELECT [Value] FROM tbSettings WHERE [Key] = ?"
-        Dim Command As OleDbCommand = New OleDbCommand(izsqlString, labsakConnection)
+        szsqlString = "SELECT [Value] FROM tbSettings WHERE [Key] = ?"
+        Dim Command As OleDbCommand = New OleDbCommand(szsqlString, labsakConnection)
         Command.Parameters.AddWithValue("?", If(szOptionName, String.Empty))
         Dim ldAdapter As OleDbDataAdapter = New OleDbDataAdapter(Command)
         Try
@@ -572,7 +572,7 @@ log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().Dec
             Dim ws As New no.medarbeideren.Resources.ResourcesService
             ws.Url = _PlannerResourcesURL
 
-            objres = ws.GetLocations(UserName, PassWord, _ApplicationGud)
+            objres = ws.GetLocations(UserName, PassWord, _ApplicationGuid)
             objReturn = objres
         Catch objExc As Exception
             MsgBox("Error getting locations. " & objExc.Message, MsgBoxStyle.Exclamation)
@@ -588,7 +588,7 @@ log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().Dec
 
             ws.Url = _PlannerResourcesURL
 
-            objres = ws.GetGroups(UserName, PassWord, _ApplicationGud)
+            objres = ws.GetGroups(UserName, PassWord, _ApplicationGuid)
             objReturn = objres
         Catch objExc As Exception
             MsgBox("Error getting organizations. " & objExc.Message, MsgBoxStyle.Exclamation)
@@ -609,7 +609,7 @@ log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().Dec
 
             ws.Url = _PlannerResourcesURL
 
-            objres = ws.GetOrganizations(UserName, PassWord, _ApplicationGud)
+            objres = ws.GetOrganizations(UserName, PassWord, _ApplicationGuid)
             objReturn = objres
         Catch objExc As Exception
             MsgBox("Error getting organizations. " & objExc.Message, MsgBoxStyle.Exclamation)
@@ -648,7 +648,7 @@ log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().Dec
                     'Find labels for this location
                     objLabels = Nothing
                     Try
-                        objLabels = wsResources.GetLabels(Me._UserName, Me._PassWord, Me._ApplicationGud, objLPLoc.Organizationid)
+                        objLabels = wsResources.GetLabels(Me._UserName, Me._PassWord, Me._ApplicationGuid, objLPLoc.Organizationid)
                     Catch exc As Exception
                         MsgBox("Exception in call Service.GetLabels: " & exc.Message & vbCrLf & "Location: " & szLoc & vbCrLf & "OrgGUID: " & objLPLoc.Organizationid.ToString, MsgBoxStyle.Critical)
                     End Try
