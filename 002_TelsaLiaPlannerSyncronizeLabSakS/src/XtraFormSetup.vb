@@ -75,7 +75,6 @@ log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().Dec
     Private Function GetUserDBConnectionString() As String
         Try
             Dim strConnection As String = String.Empty
-            strConnection = String.Empty
             Dim objRegKey As RegistryKey
             Try
                 objRegKey = Registry.CurrentUser.OpenSubKey("Software\Fenlatia Data AS\TelsaLia Login Manager\Settings", False)
@@ -257,16 +256,9 @@ log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().Dec
         Try
             Dim ws_DNS As TelsaLia.Planner.Syncronize.com.mylabora.DNS.Service = New TelsaLia.Planner.Syncronize.com.mylabora.DNS.Service
 
-            Dim szSsoURL As String
-            Dim szPlannerEventsURL As String
-            Dim szPlannerResourcesURL As String
-
-            szSsoURL = ws_DNS.GetServerAddress("SSO", szAnswer)
-            _SsoURL = szSsoURL
-            szPlannerEventsURL = ws_DNS.GetServerAddress("PlannerEvents2", szAnswer)
-            _PlannerEventsURL = szPlannerEventsURL
-            szPlannerResourcesURL = ws_DNS.GetServerAddress("PlannerResources2", szAnswer)
-            _PlannerResourcesURL = szPlannerResourcesURL
+            _SsoURL = ws_DNS.GetServerAddress("SSO", szAnswer)
+            _PlannerEventsURL = ws_DNS.GetServerAddress("PlannerEvents2", szAnswer)
+            _PlannerResourcesURL = ws_DNS.GetServerAddress("PlannerResources2", szAnswer)
             resolveDNS = True
         Catch objExc As Exception
             MsgBox("resolveDNS: " & objExc.Message)
@@ -365,9 +357,7 @@ log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().Dec
     ''' </summary>
     Private Function currentSynchSetting() As Boolean
         Dim dataset As New DataSet()
-        Dim szConnectionString As String
-        szConnectionString = _LabsakConnectionstring
-        Dim labsakConnection As New OleDbConnection(szConnectionString)
+        Dim labsakConnection As New OleDbConnection(_LabsakConnectionstring)
         Dim szsqlString As String
 
         szsqlString = "SELECT [Value] FROM tbSettings WHERE [Key] = 'SynchWithTelsaLiaPlanner'"
@@ -400,9 +390,7 @@ log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().Dec
     ''' </summary>
     Private Function readLSOption(ByVal szOptionName As String) As Boolean
         Dim dataset As New DataSet()
-        Dim szConnectionString As String
-        szConnectionString = _LabsakConnectionstring
-        Dim labsakConnection As New OleDbConnection(szConnectionString)
+        Dim labsakConnection As New OleDbConnection(_LabsakConnectionstring)
         Dim szsqlString As String
 
         szsqlString = "SELECT [Value] FROM tbSettings WHERE [Key] = ?"
@@ -442,8 +430,7 @@ log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().Dec
 
             szConnectionString = _UserDbConnectionstring
             ' start 070409
-            Dim objLSUsers As LSUsers = New LSUsers(UserName, PassWord, szConnectionString)
-            _Users = objLSUsers.getLSUsers
+            _Users = New LSUsers(UserName, PassWord, szConnectionString).getLSUsers
             If _Users.Count > 0 Then
                 For Each objUser As LSUser In _Users
                     Me.CheckedListBoxControl1.Items.Add(New DevExpress.XtraEditors.Controls.CheckedListBoxItem(objUser.UserName))
@@ -568,12 +555,10 @@ log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().Dec
     Private Function getLPLocations(ByVal UserName As String, ByVal PassWord As String) As no.medarbeideren.Resources.ResourceItem()
         Dim objReturn() As no.medarbeideren.Resources.ResourceItem = {}
         Try
-            Dim objres() As no.medarbeideren.Resources.ResourceItem
             Dim ws As New no.medarbeideren.Resources.ResourcesService
             ws.Url = _PlannerResourcesURL
 
-            objres = ws.GetLocations(UserName, PassWord, _ApplicationGuid)
-            objReturn = objres
+            objReturn = ws.GetLocations(UserName, PassWord, _ApplicationGuid)
         Catch objExc As Exception
             MsgBox("Error getting locations. " & objExc.Message, MsgBoxStyle.Exclamation)
         End Try
@@ -583,13 +568,11 @@ log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().Dec
     Private Function getLPGroups(ByVal UserName As String, ByVal PassWord As String) As no.medarbeideren.Resources.ResourceItem()
         Dim objReturn() As no.medarbeideren.Resources.ResourceItem = {}
         Try
-            Dim objres() As no.medarbeideren.Resources.ResourceItem
             Dim ws As New no.medarbeideren.Resources.ResourcesService
 
             ws.Url = _PlannerResourcesURL
 
-            objres = ws.GetGroups(UserName, PassWord, _ApplicationGuid)
-            objReturn = objres
+            objReturn = ws.GetGroups(UserName, PassWord, _ApplicationGuid)
         Catch objExc As Exception
             MsgBox("Error getting organizations. " & objExc.Message, MsgBoxStyle.Exclamation)
         End Try
@@ -604,13 +587,11 @@ log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().Dec
         Dim objReturn() As no.medarbeideren.Resources.ResourceItem = Nothing
 
         Try
-            Dim objres() As no.medarbeideren.Resources.ResourceItem
             Dim ws As New no.medarbeideren.Resources.ResourcesService
 
             ws.Url = _PlannerResourcesURL
 
-            objres = ws.GetOrganizations(UserName, PassWord, _ApplicationGuid)
-            objReturn = objres
+            objReturn = ws.GetOrganizations(UserName, PassWord, _ApplicationGuid)
         Catch objExc As Exception
             MsgBox("Error getting organizations. " & objExc.Message, MsgBoxStyle.Exclamation)
         End Try
@@ -832,13 +813,10 @@ log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().Dec
 
     Private Function SaveSynchState(ByVal SynchState As Boolean) As Boolean
         Try
-            Dim szConnectionString As String = String.Empty
             Dim szsqlString As String
 
-            szConnectionString = _LabsakConnectionstring
-
             szsqlString = "DELETE FROM tbSettings WHERE [Key]='SynchWithTelsaLiaPlanner'"
-            Dim myConnection As New OleDbConnection(szConnectionString)
+            Dim myConnection As New OleDbConnection(_LabsakConnectionstring)
             myConnection.Open()
             Dim myCommand As New OleDbCommand(szsqlString, myConnection)
             myCommand.CommandText = szsqlString
@@ -864,13 +842,10 @@ log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().Dec
     ''' </summary>
     Private Function SaveLSOption(ByVal OptionValue As Boolean, ByVal szOptionName As String) As Boolean
         Try
-            Dim szConnectionString As String = String.Empty
             Dim szsqlString As String
 
-            szConnectionString = _LabsakConnectionstring
-
             szsqlString = "DELETE FROM tbSettings WHERE [Key]=?"
-            Dim myConnection As New OleDbConnection(szConnectionString)
+            Dim myConnection As New OleDbConnection(_LabsakConnectionstring)
             myConnection.Open()
             Dim myCommand As New OleDbCommand(szsqlString, myConnection)
             myCommand.CommandText = szsqlString
@@ -1104,8 +1079,7 @@ log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().Dec
     ''' </summary>
     Private Sub TextEdit2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextEdit2.KeyPress
         Try
-            Dim chCR As Char = Chr(13)
-            If e.KeyChar = chCR Then
+            If e.KeyChar = ControlChars.Cr Then
                 If Len(Me.TextEdit2.Text) > 0 Then
                     Me.SimpleButton1.PerformClick()
                 End If
