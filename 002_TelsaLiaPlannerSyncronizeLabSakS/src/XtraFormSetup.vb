@@ -115,15 +115,15 @@ log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().Dec
     ''' </summary>
     Private Function getLabsakConnectionString() As String
         Dim strConnection As String = String.Empty
-        Dim objRegKey As Object
-        Dim objRegKeyFR As Object
+        Dim szLabsakRegKey As String
+        Dim szFellesrdRegKey As String
         Dim szProvider As String = String.Empty
         Dim szDataSource As String = String.Empty
         Dim szCatalog As String = String.Empty
         Dim szRegKey As String = String.Empty
 
-        objRegKey = "Software\Fenlatia Data AS\TelsaLia Saksbehandler\Settings"
-        objRegKeyFR = "Software\Fenlatia Data AS\TelsaLia Fellesråd\Settings"
+        szLabsakRegKey = "Software\Fenlatia Data AS\TelsaLia Saksbehandler\Settings"
+        szFellesrdRegKey = "Software\Fenlatia Data AS\TelsaLia Fellesråd\Settings"
 
         Try
             'Reset Connection string
@@ -133,9 +133,9 @@ log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().Dec
             End If
             'Read Registrykey
             If _SetupFellesrd Then
-                szRegKey = objRegKeyFR
+                szRegKey = szFellesrdRegKey
             Else
-                szRegKey = objRegKey
+                szRegKey = szLabsakRegKey
             End If
             Try
                 Dim objRegistryKey As RegistryKey = Registry.CurrentUser.OpenSubKey(szRegKey, False)
