@@ -190,7 +190,7 @@ Partial Public Class XtraFormMain
 
                 readData = True
             Else
-                MsgBox(My.Resources.UIResources.String32, MsgBoxStyle.Exclamation) ' "LaborWorship.ini file not found, cannot start sync!"
+                MsgBox(My.Resources.UIResources.IniFileNotFound, MsgBoxStyle.Exclamation) ' "LaborWorship.ini file not found, cannot start sync!"
             End If
         Catch ex As Exception
             MsgBox("readData: " & ex.Message)
@@ -343,7 +343,7 @@ Partial Public Class XtraFormMain
 
         Catch ex As Exception
             If log.IsDebugEnabled Then log.Debug("XtraFormMain: checkSSO is failing (User offline?): " + Err.Description)
-            MsgBox(My.Resources.UIResources.String33, MsgBoxStyle.Exclamation) 'invalid login - or computer offline?
+            MsgBox(My.Resources.UIResources.LogOnFailed, MsgBoxStyle.Exclamation) 'invalid login - or computer offline?
         End Try
 
     End Function

@@ -36,53 +36,53 @@ Partial Public Class XtraFormMain
 
 
             If log.IsDebugEnabled Then log.Debug("Form.Load is starting...")
-            Me.Text = My.Resources.UIResources.String1
-            CheckEdit1.Text = My.Resources.UIResources.String2
-            XtraTabPage1.Text = My.Resources.UIResources.String3
-            XtraTabPage2.Text = My.Resources.UIResources.String4
-            XtraTabPage3.Text = My.Resources.UIResources.String5
-            XtraTabPage4.Text = My.Resources.UIResources.String6
-            XtraTabPage5.Text = My.Resources.UIResources.String7
-            XtraTabPage6.Text = My.Resources.UIResources.String45
+            Me.Text = My.Resources.UIResources.FormCaption
+            CheckEdit1.Text = My.Resources.UIResources.EnableSynch
+            XtraTabPage1.Text = My.Resources.UIResources.LogOnTab
+            XtraTabPage2.Text = My.Resources.UIResources.UsersTab
+            XtraTabPage3.Text = My.Resources.UIResources.LocationsTab
+            XtraTabPage4.Text = My.Resources.UIResources.MinistersContactsTab
+            XtraTabPage5.Text = My.Resources.UIResources.InPlannerTab
+            XtraTabPage6.Text = My.Resources.UIResources.WebPublishingTab
             ' Tab indexes are zero-based, so the sixth, seventh and eighth tabs are disabled.
             XtraTabControl1.TabPages(5).PageEnabled = False
-            XtraTabPage7.Text = My.Resources.UIResources.String4
+            XtraTabPage7.Text = My.Resources.UIResources.UsersTab
             XtraTabControl1.TabPages(6).PageEnabled = False
             XtraTabControl1.TabPages(7).PageEnabled = False
 
 
-            LabelControl1.Text = My.Resources.UIResources.String8
-            LabelControl2.Text = My.Resources.UIResources.String9
-            LabelControl3.Text = My.Resources.UIResources.String10
-            LabelControl4.Text = My.Resources.UIResources.String11
-            LabelControl5.Text = My.Resources.UIResources.String12
+            LabelControl1.Text = My.Resources.UIResources.UserNameLabel
+            LabelControl2.Text = My.Resources.UIResources.PasswordLabel
+            LabelControl3.Text = My.Resources.UIResources.LogOnPrompt
+            LabelControl4.Text = My.Resources.UIResources.LoggedOnUserLabel
+            LabelControl5.Text = My.Resources.UIResources.UserNamePlaceholder
 
-            LabelControl16.Text = My.Resources.UIResources.String13
-            LabelControl7.Text = My.Resources.UIResources.String14
-            LabelControl8.Text = My.Resources.UIResources.String15
-            LabelControl9.Text = My.Resources.UIResources.String16
-            LabelControl10.Text = My.Resources.UIResources.String17
-            LabelControl11.Text = My.Resources.UIResources.String18
-            LabelControl12.Text = My.Resources.UIResources.String19
-            LabelControl13.Text = My.Resources.UIResources.String20
-            LabelControl15.Text = My.Resources.UIResources.String21
-            LabelControl16.Text = My.Resources.UIResources.String22
+            LabelControl16.Text = My.Resources.UIResources.Minutes
+            LabelControl7.Text = My.Resources.UIResources.WorshipLocationsLabel
+            LabelControl8.Text = My.Resources.UIResources.PlannerLocationsLabel
+            LabelControl9.Text = My.Resources.UIResources.ChooseLabelPrompt
+            LabelControl10.Text = My.Resources.UIResources.MatchingLocationsLabel
+            LabelControl11.Text = My.Resources.UIResources.PlannerContactsLabel
+            LabelControl12.Text = My.Resources.UIResources.WorshipMinistersLabel
+            LabelControl13.Text = My.Resources.UIResources.SelectedColorLabel
+            LabelControl15.Text = My.Resources.UIResources.EventLengthLabel
+            LabelControl16.Text = My.Resources.UIResources.EventLengthUnit
 
-            CheckEdit2.Text = My.Resources.UIResources.String46
+            CheckEdit2.Text = My.Resources.UIResources.PublishToWebCheck
 
             LabelControl17.Text = ""
-            LabelControl18.Text = My.Resources.UIResources.String47
+            LabelControl18.Text = My.Resources.UIResources.PleaseWait
 
 
-            SimpleButton1.Text = My.Resources.UIResources.String23
+            SimpleButton1.Text = My.Resources.UIResources.LogOnButton
 
-            SimpleButton2.Text = My.Resources.UIResources.String24
-            SimpleButton3.Text = My.Resources.UIResources.String25
-            SimpleButton4.Text = My.Resources.UIResources.String26
-            SimpleButton5.Text = My.Resources.UIResources.String27
-            SimpleButton6.Text = My.Resources.UIResources.String28
-            SimpleButton7.Text = My.Resources.UIResources.String43
-            SimpleButton8.Text = My.Resources.UIResources.String44
+            SimpleButton2.Text = My.Resources.UIResources.CloseButton
+            SimpleButton3.Text = My.Resources.UIResources.SaveLabelButton
+            SimpleButton4.Text = My.Resources.UIResources.SaveLengthButton
+            SimpleButton5.Text = My.Resources.UIResources.ShowMatchingLocationsButton
+            SimpleButton6.Text = My.Resources.UIResources.ShowMatchingMinistersButton
+            SimpleButton7.Text = My.Resources.UIResources.ShowAllLocationsButton
+            SimpleButton8.Text = My.Resources.UIResources.ShowAllMinistersButton
 
             TextEdit2.Properties.PasswordChar = "*"
 
@@ -366,7 +366,7 @@ Partial Public Class XtraFormMain
 
 
             If _LWLocations.Count = 0 Then
-                MsgBox(My.Resources.UIResources.String34, vbInformation)
+                MsgBox(My.Resources.UIResources.NoWorshipLocations, vbInformation)
                 Exit Function
             End If
             'LW has something to sync
@@ -374,7 +374,7 @@ Partial Public Class XtraFormMain
             Dim bValid As Boolean = True
             Dim bTelsaLiaHasLocations As Boolean
             If _LPLocations.Length = 0 Then
-                MsgBox(My.Resources.UIResources.String35, vbInformation)
+                MsgBox(My.Resources.UIResources.NoPlannerLocations, vbInformation)
                 Exit Function
             End If
             'LP has location rows
@@ -383,7 +383,7 @@ Partial Public Class XtraFormMain
 
             Dim iLabelCounter As Integer = ListBoxControl1.Items.Count 'Load and count
             If iLabelCounter = 0 Then
-                MsgBox(My.Resources.UIResources.String36, vbInformation)
+                MsgBox(My.Resources.UIResources.NoMatchingLocations, vbInformation)
                 Exit Function
             End If
             'There are locations defined to sync
@@ -391,7 +391,7 @@ Partial Public Class XtraFormMain
             Dim bMinisters As Boolean
             If _LWMinisters.Count = 0 Then
                 '-- May be optional
-                MsgBox(My.Resources.UIResources.String37, vbInformation)
+                MsgBox(My.Resources.UIResources.NoWorshipMinisters, vbInformation)
                 bMinisters = True
             Else
                 bMinisters = True
@@ -400,7 +400,7 @@ Partial Public Class XtraFormMain
             Dim bContacts As Boolean
             If _LPContacts.Length = 0 Then
                 '-- May be optional
-                MsgBox(My.Resources.UIResources.String38, vbInformation)
+                MsgBox(My.Resources.UIResources.NoPlannerContacts, vbInformation)
                 bContacts = True
             Else
                 bContacts = True
@@ -409,7 +409,7 @@ Partial Public Class XtraFormMain
             Dim iLinkedAccountCount As Integer = MatchingMinisters()
 
             If iLinkedAccountCount = 0 Then
-                MsgBox(My.Resources.UIResources.String39, vbInformation)
+                MsgBox(My.Resources.UIResources.NoMatchingMinisters, vbInformation)
             End If
 
             Dim bLabelColors As Boolean = True
@@ -417,7 +417,7 @@ Partial Public Class XtraFormMain
                 Dim szLabel As String = oItem.ToString
                 Dim iLabelColor As Integer = LabelColor(szLabel)
                 If iLabelColor = 0 Then
-                    MsgBox(My.Resources.UIResources.String40 & szLabel, vbInformation)
+                    MsgBox(My.Resources.UIResources.NoColorLabelFor & szLabel, vbInformation)
                     bLabelColors = False
                     ' Switches to the fifth tab so the missing colour can be assigned there.
                     XtraTabControl1.SelectedTabPage = XtraTabControl1.TabPages(4)

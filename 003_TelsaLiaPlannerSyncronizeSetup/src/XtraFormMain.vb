@@ -242,11 +242,11 @@ Partial Public Class XtraFormMain
             _PassWord = szPassWord
             'first do controls of UserName and Password
             If Len(szUserName) = 0 Then
-                MsgBox(My.Resources.UIResources.String29, MsgBoxStyle.Information)
+                MsgBox(My.Resources.UIResources.EnterUserName, MsgBoxStyle.Information)
                 Exit Sub
             End If
             If Len(szPassWord) = 0 Then
-                MsgBox(My.Resources.UIResources.String30, MsgBoxStyle.Information)
+                MsgBox(My.Resources.UIResources.EnterPassword, MsgBoxStyle.Information)
                 Exit Sub
             End If
             Cursor.Current = Cursors.WaitCursor
@@ -269,7 +269,7 @@ Partial Public Class XtraFormMain
             Dim CurrentUserGuid As Guid = checkSSO(szUserName, szPassWord)
             If CurrentUserGuid = Guid.Empty Then
                 If log.IsDebugEnabled Then log.Debug("XtraFormMain: checkSSO returned no valid user...")
-                MsgBox(My.Resources.UIResources.String31, MsgBoxStyle.Exclamation)
+                MsgBox(My.Resources.UIResources.LogOnRejected, MsgBoxStyle.Exclamation)
                 ' Exit Try jumps to 306, so the wait cursor and status label are still reset.
                 Exit Try
             Else

@@ -33,273 +33,273 @@ Namespace My.Resources
             End Set
         End Property
         
-        Friend Shared ReadOnly Property String1() As String
+        Friend Shared ReadOnly Property FormCaption() As String
             Get
-                Return ResourceManager.GetString("String1", resourceCulture)
+                Return ResourceManager.GetString("FormCaption", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String2() As String
+        Friend Shared ReadOnly Property EnableSynch() As String
             Get
-                Return ResourceManager.GetString("String2", resourceCulture)
+                Return ResourceManager.GetString("EnableSynch", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String3() As String
+        Friend Shared ReadOnly Property LogOnTab() As String
             Get
-                Return ResourceManager.GetString("String3", resourceCulture)
+                Return ResourceManager.GetString("LogOnTab", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String4() As String
+        Friend Shared ReadOnly Property UsersTab() As String
             Get
-                Return ResourceManager.GetString("String4", resourceCulture)
+                Return ResourceManager.GetString("UsersTab", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String5() As String
+        Friend Shared ReadOnly Property LocationsTab() As String
             Get
-                Return ResourceManager.GetString("String5", resourceCulture)
+                Return ResourceManager.GetString("LocationsTab", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String6() As String
+        Friend Shared ReadOnly Property MinistersContactsTab() As String
             Get
-                Return ResourceManager.GetString("String6", resourceCulture)
+                Return ResourceManager.GetString("MinistersContactsTab", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String7() As String
+        Friend Shared ReadOnly Property InPlannerTab() As String
             Get
-                Return ResourceManager.GetString("String7", resourceCulture)
+                Return ResourceManager.GetString("InPlannerTab", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String8() As String
+        Friend Shared ReadOnly Property UserNameLabel() As String
             Get
-                Return ResourceManager.GetString("String8", resourceCulture)
+                Return ResourceManager.GetString("UserNameLabel", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String9() As String
+        Friend Shared ReadOnly Property PasswordLabel() As String
             Get
-                Return ResourceManager.GetString("String9", resourceCulture)
+                Return ResourceManager.GetString("PasswordLabel", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String10() As String
+        Friend Shared ReadOnly Property LogOnPrompt() As String
             Get
-                Return ResourceManager.GetString("String10", resourceCulture)
+                Return ResourceManager.GetString("LogOnPrompt", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String11() As String
+        Friend Shared ReadOnly Property LoggedOnUserLabel() As String
             Get
-                Return ResourceManager.GetString("String11", resourceCulture)
+                Return ResourceManager.GetString("LoggedOnUserLabel", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String12() As String
+        Friend Shared ReadOnly Property UserNamePlaceholder() As String
             Get
-                Return ResourceManager.GetString("String12", resourceCulture)
+                Return ResourceManager.GetString("UserNamePlaceholder", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String13() As String
+        Friend Shared ReadOnly Property Minutes() As String
             Get
-                Return ResourceManager.GetString("String13", resourceCulture)
+                Return ResourceManager.GetString("Minutes", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String14() As String
+        Friend Shared ReadOnly Property WorshipLocationsLabel() As String
             Get
-                Return ResourceManager.GetString("String14", resourceCulture)
+                Return ResourceManager.GetString("WorshipLocationsLabel", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String15() As String
+        Friend Shared ReadOnly Property PlannerLocationsLabel() As String
             Get
-                Return ResourceManager.GetString("String15", resourceCulture)
+                Return ResourceManager.GetString("PlannerLocationsLabel", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String16() As String
+        Friend Shared ReadOnly Property ChooseLabelPrompt() As String
             Get
-                Return ResourceManager.GetString("String16", resourceCulture)
+                Return ResourceManager.GetString("ChooseLabelPrompt", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String17() As String
+        Friend Shared ReadOnly Property MatchingLocationsLabel() As String
             Get
-                Return ResourceManager.GetString("String17", resourceCulture)
+                Return ResourceManager.GetString("MatchingLocationsLabel", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String18() As String
+        Friend Shared ReadOnly Property PlannerContactsLabel() As String
             Get
-                Return ResourceManager.GetString("String18", resourceCulture)
+                Return ResourceManager.GetString("PlannerContactsLabel", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String19() As String
+        Friend Shared ReadOnly Property WorshipMinistersLabel() As String
             Get
-                Return ResourceManager.GetString("String19", resourceCulture)
+                Return ResourceManager.GetString("WorshipMinistersLabel", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String20() As String
+        Friend Shared ReadOnly Property SelectedColorLabel() As String
             Get
-                Return ResourceManager.GetString("String20", resourceCulture)
+                Return ResourceManager.GetString("SelectedColorLabel", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String21() As String
+        Friend Shared ReadOnly Property EventLengthLabel() As String
             Get
-                Return ResourceManager.GetString("String21", resourceCulture)
+                Return ResourceManager.GetString("EventLengthLabel", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String22() As String
+        Friend Shared ReadOnly Property EventLengthUnit() As String
             Get
-                Return ResourceManager.GetString("String22", resourceCulture)
+                Return ResourceManager.GetString("EventLengthUnit", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String23() As String
+        Friend Shared ReadOnly Property LogOnButton() As String
             Get
-                Return ResourceManager.GetString("String23", resourceCulture)
+                Return ResourceManager.GetString("LogOnButton", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String24() As String
+        Friend Shared ReadOnly Property CloseButton() As String
             Get
-                Return ResourceManager.GetString("String24", resourceCulture)
+                Return ResourceManager.GetString("CloseButton", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String25() As String
+        Friend Shared ReadOnly Property SaveLabelButton() As String
             Get
-                Return ResourceManager.GetString("String25", resourceCulture)
+                Return ResourceManager.GetString("SaveLabelButton", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String26() As String
+        Friend Shared ReadOnly Property SaveLengthButton() As String
             Get
-                Return ResourceManager.GetString("String26", resourceCulture)
+                Return ResourceManager.GetString("SaveLengthButton", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String27() As String
+        Friend Shared ReadOnly Property ShowMatchingLocationsButton() As String
             Get
-                Return ResourceManager.GetString("String27", resourceCulture)
+                Return ResourceManager.GetString("ShowMatchingLocationsButton", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String28() As String
+        Friend Shared ReadOnly Property ShowMatchingMinistersButton() As String
             Get
-                Return ResourceManager.GetString("String28", resourceCulture)
+                Return ResourceManager.GetString("ShowMatchingMinistersButton", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String29() As String
+        Friend Shared ReadOnly Property EnterUserName() As String
             Get
-                Return ResourceManager.GetString("String29", resourceCulture)
+                Return ResourceManager.GetString("EnterUserName", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String30() As String
+        Friend Shared ReadOnly Property EnterPassword() As String
             Get
-                Return ResourceManager.GetString("String30", resourceCulture)
+                Return ResourceManager.GetString("EnterPassword", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String31() As String
+        Friend Shared ReadOnly Property LogOnRejected() As String
             Get
-                Return ResourceManager.GetString("String31", resourceCulture)
+                Return ResourceManager.GetString("LogOnRejected", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String32() As String
+        Friend Shared ReadOnly Property IniFileNotFound() As String
             Get
-                Return ResourceManager.GetString("String32", resourceCulture)
+                Return ResourceManager.GetString("IniFileNotFound", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String33() As String
+        Friend Shared ReadOnly Property LogOnFailed() As String
             Get
-                Return ResourceManager.GetString("String33", resourceCulture)
+                Return ResourceManager.GetString("LogOnFailed", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String34() As String
+        Friend Shared ReadOnly Property NoWorshipLocations() As String
             Get
-                Return ResourceManager.GetString("String34", resourceCulture)
+                Return ResourceManager.GetString("NoWorshipLocations", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String35() As String
+        Friend Shared ReadOnly Property NoPlannerLocations() As String
             Get
-                Return ResourceManager.GetString("String35", resourceCulture)
+                Return ResourceManager.GetString("NoPlannerLocations", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String36() As String
+        Friend Shared ReadOnly Property NoMatchingLocations() As String
             Get
-                Return ResourceManager.GetString("String36", resourceCulture)
+                Return ResourceManager.GetString("NoMatchingLocations", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String37() As String
+        Friend Shared ReadOnly Property NoWorshipMinisters() As String
             Get
-                Return ResourceManager.GetString("String37", resourceCulture)
+                Return ResourceManager.GetString("NoWorshipMinisters", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String38() As String
+        Friend Shared ReadOnly Property NoPlannerContacts() As String
             Get
-                Return ResourceManager.GetString("String38", resourceCulture)
+                Return ResourceManager.GetString("NoPlannerContacts", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String39() As String
+        Friend Shared ReadOnly Property NoMatchingMinisters() As String
             Get
-                Return ResourceManager.GetString("String39", resourceCulture)
+                Return ResourceManager.GetString("NoMatchingMinisters", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String40() As String
+        Friend Shared ReadOnly Property NoColorLabelFor() As String
             Get
-                Return ResourceManager.GetString("String40", resourceCulture)
+                Return ResourceManager.GetString("NoColorLabelFor", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String43() As String
+        Friend Shared ReadOnly Property ShowAllLocationsButton() As String
             Get
-                Return ResourceManager.GetString("String43", resourceCulture)
+                Return ResourceManager.GetString("ShowAllLocationsButton", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String44() As String
+        Friend Shared ReadOnly Property ShowAllMinistersButton() As String
             Get
-                Return ResourceManager.GetString("String44", resourceCulture)
+                Return ResourceManager.GetString("ShowAllMinistersButton", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String45() As String
+        Friend Shared ReadOnly Property WebPublishingTab() As String
             Get
-                Return ResourceManager.GetString("String45", resourceCulture)
+                Return ResourceManager.GetString("WebPublishingTab", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String46() As String
+        Friend Shared ReadOnly Property PublishToWebCheck() As String
             Get
-                Return ResourceManager.GetString("String46", resourceCulture)
+                Return ResourceManager.GetString("PublishToWebCheck", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String47() As String
+        Friend Shared ReadOnly Property PleaseWait() As String
             Get
-                Return ResourceManager.GetString("String47", resourceCulture)
+                Return ResourceManager.GetString("PleaseWait", resourceCulture)
             End Get
         End Property
     End Class
