@@ -24,8 +24,8 @@ Public Class LWUsers
     Private Function readLWUsers() As Boolean
         Dim oDSLWUsers As DataSet
         Dim oData_LWUsers As DataTable
-        Dim oDRYW As DataRow
-        Dim sqlYW As String
+        Dim oDRLWUser As DataRow
+        Dim sqlLWUsers As String
         Dim oConLWUsers As OleDbConnection
         Dim oCmdLWUsers As OleDbCommand
         Dim oDA_LWUsers As OleDbDataAdapter
@@ -35,21 +35,21 @@ Public Class LWUsers
 
             oConLWUsers = New OleDbConnection(_ConString)
 
-            sqlYW = "SELECT * FROM tbUsers ORDER BY Name"
-            oCmdLWUsers = New OleDbCommand(sqlYW, oConLWUsers)
+            sqlLWUsers = "SELECT * FROM tbUsers ORDER BY Name"
+            oCmdLWUsers = New OleDbCommand(sqlLWUsers, oConLWUsers)
             oDA_LWUsers = New OleDbDataAdapter(oCmdLWUsers)
             oDA_LWUsers.Fill(oDSLWUsers)
             If oDSLWUsers.Tables(0).Rows.Count > 0 Then
 
-                For Each oDRYW In oDSLWUsers.Tables(0).Rows
+                For Each oDRLWUser In oDSLWUsers.Tables(0).Rows
 
                     oLWUser = New LWUser
 
 
                     ' The "id" and "Name" columns must exist in tbUsers, or the read stops at the
                     ' first row.
-                    oLWUser.UserID = oDRYW("id")
-                    oLWUser.UserName = oDRYW("Name")
+                    oLWUser.UserID = oDRLWUser("id")
+                    oLWUser.UserName = oDRLWUser("Name")
                     _LWUserList.Add(oLWUser)
                 Next
             End If
@@ -73,12 +73,12 @@ Public Class LWUsers
     ''' truncated.
     ''' </summary>
     Private Function ReadINI(ByVal Section As String, ByVal Key As String, ByVal File As String) As String
-        Dim RetVal As String
+        Dim sDefault As String
         Dim sb As System.Text.StringBuilder
         sb = New System.Text.StringBuilder(256)
-        RetVal = "None"
+        sDefault = "None"
 
-        GetPrivateProfileStringA(Section, Key, RetVal, sb, sb.Capacity, File)
+        GetPrivateProfileStringA(Section, Key, sDefault, sb, sb.Capacity, File)
         Return sb.ToString()
 
     End Function

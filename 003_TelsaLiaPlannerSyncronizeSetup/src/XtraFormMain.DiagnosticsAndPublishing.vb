@@ -94,7 +94,7 @@ Partial Public Class XtraFormMain
     End Sub
     Private Sub CheckEdit2_CheckedChanged(ByVal sender As System.Object, ByVal e As EventArgs) Handles CheckEdit2.CheckedChanged
 
-        Dim bCheckEdit2 As Boolean
+        Dim bPublishToWeb As Boolean
         Dim sKeyName As String = String.Empty
 
         ' While mbEatCheckEvent is True, a change to the check state is neither saved nor
@@ -104,19 +104,19 @@ Partial Public Class XtraFormMain
 
         Select Case CheckEdit2.CheckState
             Case CheckState.Checked
-                bCheckEdit2 = True
+                bPublishToWeb = True
             Case Else
-                bCheckEdit2 = False
+                bPublishToWeb = False
         End Select
         ' The option is saved before the controls are shown or hidden, so the setting is stored
         ' even if updating the controls fails.
-        SaveLWOption(bCheckEdit2, sKeyName)
+        SaveLWOption(bPublishToWeb, sKeyName)
         ' if publish to web is turned off, then make sure the suboptions are hidden
-        CheckEdit3.Visible = bCheckEdit2
-        Label8.Visible = bCheckEdit2
-        Label9.Visible = bCheckEdit2
-        SimpleButton12.Visible = bCheckEdit2
-        WebBrowser1.Visible = bCheckEdit2
+        CheckEdit3.Visible = bPublishToWeb
+        Label8.Visible = bPublishToWeb
+        Label9.Visible = bPublishToWeb
+        SimpleButton12.Visible = bPublishToWeb
+        WebBrowser1.Visible = bPublishToWeb
     End Sub
 
     Private Sub Button1_Click1(ByVal sender As System.Object, ByVal e As EventArgs) Handles Button1.Click
@@ -153,13 +153,13 @@ Partial Public Class XtraFormMain
         Dim oEventsService As EventsService = New EventsService()
         Dim oLPEvent As EventSerialized
         Dim sEventInfo As String = String.Empty
-        Dim bOrganization As String = String.Empty
-        Dim bLocation As String = String.Empty
-        Dim bContacts As String = String.Empty
+        Dim sOrganization As String = String.Empty
+        Dim sLocation As String = String.Empty
+        Dim sContacts As String = String.Empty
 
         oEventsService.Url = _PlannerEventsURL
         Try
-            oLPEvent = oEventsService.GetEvent(_UserName, _PassWord, _ApplicationGud, LPEventGUID)
+            oLPEvent = oEventsService.GetEvent(_UserName, _PassWord, _ApplicationGuid, LPEventGUID)
             If Not oLPEvent Is Nothing Then
                 For Each oResource As no.medarbeideren.Events.ResourceItem In oLPEvent.ScheduledResources
                     ' resourceType=1 (Organization)
@@ -167,36 +167,36 @@ Partial Public Class XtraFormMain
                     ' resourceType=5 (Contact)
                     Select Case oResource.ResourceType
                         Case 1
-                            If bOrganization.Length = 0 Then
-                                bOrganization = "ORGANIZATION: " & oResource.ResourceCaption
+                            If sOrganization.Length = 0 Then
+                                sOrganization = "ORGANIZATION: " & oResource.ResourceCaption
                             Else
-                                bOrganization &= ", " & oResource.ResourceCaption
+                                sOrganization &= ", " & oResource.ResourceCaption
                             End If
                         Case 2
-                            If bLocation.Length = 0 Then
-                                bLocation = "LOCATION: " & oResource.ResourceCaption
+                            If sLocation.Length = 0 Then
+                                sLocation = "LOCATION: " & oResource.ResourceCaption
                             Else
-                                bLocation &= ",  " & oResource.ResourceCaption
+                                sLocation &= ",  " & oResource.ResourceCaption
                             End If
                         Case 5
-                            If bContacts.Length = 0 Then
-                                bContacts = "CONTACTS: " & oResource.ResourceCaption
+                            If sContacts.Length = 0 Then
+                                sContacts = "CONTACTS: " & oResource.ResourceCaption
                             Else
-                                bContacts &= ", " & oResource.ResourceCaption
+                                sContacts &= ", " & oResource.ResourceCaption
                             End If
                     End Select
                 Next
                 ' A missing category gets its own line, so the summary always has the same number
                 ' of lines.
-                If bOrganization.Length = 0 Then bOrganization = "ORGANIZATION IS MISSING"
-                If bLocation.Length = 0 Then bLocation = "LOCATION IS MISSING"
-                If bContacts.Length = 0 Then bContacts = "CONTACTS ARE MISSING"
+                If sOrganization.Length = 0 Then sOrganization = "ORGANIZATION IS MISSING"
+                If sLocation.Length = 0 Then sLocation = "LOCATION IS MISSING"
+                If sContacts.Length = 0 Then sContacts = "CONTACTS ARE MISSING"
 
                 sEventInfo = "DATE: " & Chr(13) & Chr(10)
                 sEventInfo &= oLPEvent.StartDateTime.ToString
                 sEventInfo &= Chr(13) & Chr(10) & "SUBJECT:" & Chr(13) & Chr(10) & oLPEvent.EventSubject
-                sEventInfo &= Chr(13) & Chr(10) & bOrganization & Chr(13) & Chr(10) & bLocation
-                sEventInfo &= Chr(13) & Chr(10) & bContacts
+                sEventInfo &= Chr(13) & Chr(10) & sOrganization & Chr(13) & Chr(10) & sLocation
+                sEventInfo &= Chr(13) & Chr(10) & sContacts
             Else
                 MsgBox("Event NOT found in TelsaLia Planner")
             End If
@@ -208,10 +208,10 @@ Partial Public Class XtraFormMain
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles Button2.Click
         Dim sDateString As String
-        Dim sMinister As String
+        Dim sLocation As String
         Cursor.Current = Cursors.WaitCursor
 
-        sMinister = ComboBox2.SelectedItem.ToString
+        sLocation = ComboBox2.SelectedItem.ToString
 
         If _VersionIsSQL Then
             ' SQL Server gets a quoted yyyyMMdd string literal and Access gets a #yyyy-MM-dd# date
@@ -222,7 +222,7 @@ Partial Public Class XtraFormMain
             sDateString = "#" & Format(DateTimePicker1.Value, "yyyy") & "-" & Format(DateTimePicker1.Value, "MM") & "-" & Format(DateTimePicker1.Value, "dd") & "#"
         End If
 
-        getServices(sDateString, sMinister)
+        getServices(sDateString, sLocation)
 
         Cursor.Current = Cursors.Default
     End Sub
@@ -355,7 +355,7 @@ Partial Public Class XtraFormMain
                         oEventsService.Url = _PlannerEventsURL
                         ' Only the remote event is deleted; the local link rows stay until Button7
                         ' removes them.
-                        res = oEventsService.DeleteEvent(_UserName, _PassWord, _ApplicationGud, _LPEventGUID)
+                        res = oEventsService.DeleteEvent(_UserName, _PassWord, _ApplicationGuid, _LPEventGUID)
                     Catch ex As Exception
                         MsgBox("Error deleting in LP: " & ex.Message)
                     End Try
@@ -376,7 +376,7 @@ Partial Public Class XtraFormMain
             Dim sLPConnectionString As String = getLPConnectionString()
             Dim sLPEventUUID As String
 
-            Dim sql2 As String
+            Dim sql As String
             Dim oConnectionLP As OleDbConnection = New OleDbConnection(sLPConnectionString)
             oConnectionLP.Open()
 
@@ -386,32 +386,32 @@ Partial Public Class XtraFormMain
             If _VersionIsSQL Then
                 ' The event row is deleted by its local ID, then its synced resources by GUID.
                 ' This runs locally only; the remote event is removed separately by Button6.
-                sql2 = "DELETE FROM tbTelsaLiaPlannerEvents WHERE ID=" & iEventIDLP
-                Dim oUpdateCmd99 As OleDbCommand = New OleDbCommand(sql2, oConnectionLP)
-                oUpdateCmd99.CommandText = sql2
-                oUpdateCmd99.ExecuteNonQuery()
+                sql = "DELETE FROM tbTelsaLiaPlannerEvents WHERE ID=" & iEventIDLP
+                Dim oDeleteCmd As OleDbCommand = New OleDbCommand(sql, oConnectionLP)
+                oDeleteCmd.CommandText = sql
+                oDeleteCmd.ExecuteNonQuery()
 
                 ' The OLE DB provider binds "?" placeholders by position, so the "@LPEventGuid"
                 ' name is not used for matching. The command is reused, and its first statement
                 ' had no parameters, so this is the only parameter. A Nothing GUID is sent as an
                 ' empty string.
-                sql2 = "DELETE FROM tbTelsaLiaPlannerSyncedResources WHERE LPEventGuid=?"
-                oUpdateCmd99.CommandText = sql2
-                oUpdateCmd99.Parameters.AddWithValue("@LPEventGuid", If(sLPEventUUID, String.Empty))
-                oUpdateCmd99.ExecuteNonQuery()
+                sql = "DELETE FROM tbTelsaLiaPlannerSyncedResources WHERE LPEventGuid=?"
+                oDeleteCmd.CommandText = sql
+                oDeleteCmd.Parameters.AddWithValue("@LPEventGuid", If(sLPEventUUID, String.Empty))
+                oDeleteCmd.ExecuteNonQuery()
                 oConnectionLP.Close()
             Else
                 ' Access needs the "DELETE * FROM" form; SQL Server takes "DELETE FROM". Both
                 ' branches delete the same two rows.
-                sql2 = "DELETE * FROM tbTelsaLiaPlannerEvents WHERE ID=" & iEventIDLP
-                Dim oUpdateCmd99 As OleDbCommand = New OleDbCommand(sql2, oConnectionLP)
-                oUpdateCmd99.CommandText = sql2
-                oUpdateCmd99.ExecuteNonQuery()
+                sql = "DELETE * FROM tbTelsaLiaPlannerEvents WHERE ID=" & iEventIDLP
+                Dim oDeleteCmd As OleDbCommand = New OleDbCommand(sql, oConnectionLP)
+                oDeleteCmd.CommandText = sql
+                oDeleteCmd.ExecuteNonQuery()
 
-                sql2 = "DELETE * FROM tbTelsaLiaPlannerSyncedResources WHERE LPEventGuid=?"
-                oUpdateCmd99.CommandText = sql2
-                oUpdateCmd99.Parameters.AddWithValue("@LPEventGuid", If(sLPEventUUID, String.Empty))
-                oUpdateCmd99.ExecuteNonQuery()
+                sql = "DELETE * FROM tbTelsaLiaPlannerSyncedResources WHERE LPEventGuid=?"
+                oDeleteCmd.CommandText = sql
+                oDeleteCmd.Parameters.AddWithValue("@LPEventGuid", If(sLPEventUUID, String.Empty))
+                oDeleteCmd.ExecuteNonQuery()
                 oConnectionLP.Close()
             End If
         Else
@@ -420,25 +420,25 @@ Partial Public Class XtraFormMain
     End Sub
 
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles Button8.Click
-        Dim sql2 As String
+        Dim sql As String
         Dim sLPConnectionString As String = getLPConnectionString()
         If _VersionIsSQL Then
-            sql2 = "UPDATE tbTelsaLiaPlannerActions SET Success = 1 WHERE Success=0"
+            sql = "UPDATE tbTelsaLiaPlannerActions SET Success = 1 WHERE Success=0"
         Else
             ' Concatenating CBool values inserts the words True and False, so the Access text
             ' reads "SET Success = True WHERE Success=False". The SQL Server branch uses 1 and 0
             ' instead. Every action not yet marked successful is marked successful.
-            sql2 = "UPDATE tbTelsaLiaPlannerActions SET Success = " & CBool(True) & " WHERE Success=" & CBool(False)
+            sql = "UPDATE tbTelsaLiaPlannerActions SET Success = " & CBool(True) & " WHERE Success=" & CBool(False)
         End If
         Dim oConnectionLP As OleDbConnection = Nothing
-        Dim oUpdateCmd99 As OleDbCommand
+        Dim oUpdateCmd As OleDbCommand
 
         Try
             oConnectionLP = New OleDbConnection(sLPConnectionString)
             oConnectionLP.Open()
-            oUpdateCmd99 = New OleDbCommand(sql2, oConnectionLP)
-            oUpdateCmd99.CommandText = sql2
-            oUpdateCmd99.ExecuteNonQuery()
+            oUpdateCmd = New OleDbCommand(sql, oConnectionLP)
+            oUpdateCmd.CommandText = sql
+            oUpdateCmd.ExecuteNonQuery()
             oConnectionLP.Close()
         Catch ex As Exception
             MsgBox("Error: " & ex.Message)
@@ -495,7 +495,7 @@ Partial Public Class XtraFormMain
         If bRes Then
             oResService.Url = _PlannerResourcesURL
             Try
-                oOrgWithAddress = oResService.GetTopLevelOrg(_UserName, _PassWord, _ApplicationGud, _PlannerUserGUID)
+                oOrgWithAddress = oResService.GetTopLevelOrg(_UserName, _PassWord, _ApplicationGuid, _PlannerUserGUID)
                 _LWIniFile = resolveLWIniPath()
                 SaveLWSetting("SynchTopOrgGUID", oOrgWithAddress.Id.ToString)
 
@@ -575,7 +575,7 @@ Partial Public Class XtraFormMain
 
     Private Sub CheckEdit3_CheckedChanged(ByVal sender As System.Object, ByVal e As EventArgs) Handles CheckEdit3.CheckedChanged
 
-        Dim bCheckEdit3 As Boolean
+        Dim bUseTemplate As Boolean
         Dim sKeyName As String = String.Empty
 
         If Me.mbEatCheckEvent = True Then Exit Sub
@@ -583,18 +583,18 @@ Partial Public Class XtraFormMain
 
         Select Case CheckEdit3.CheckState
             Case CheckState.Checked
-                bCheckEdit3 = True
+                bUseTemplate = True
             Case Else
-                bCheckEdit3 = False
+                bUseTemplate = False
         End Select
         ' Publishing template for web is turned on or off
-        Label8.Visible = bCheckEdit3
-        Label9.Visible = bCheckEdit3
-        SimpleButton12.Visible = bCheckEdit3
-        WebBrowser1.Visible = bCheckEdit3
-        SaveLWOption(bCheckEdit3, sKeyName)
+        Label8.Visible = bUseTemplate
+        Label9.Visible = bUseTemplate
+        SimpleButton12.Visible = bUseTemplate
+        WebBrowser1.Visible = bUseTemplate
+        SaveLWOption(bUseTemplate, sKeyName)
         ' If publishing template for web is turned off, make sure the template-file does not apear
-        Select Case bCheckEdit3
+        Select Case bUseTemplate
             Case True
 
                 ' Do nothing at present

@@ -360,7 +360,7 @@ Partial Public Class XtraFormMain
 
         Try
             resourceService.Url = _PlannerResourcesURL
-            items = resourceService.GetUsersContacts(UserName, PassWord, _ApplicationGUD, _PlannerUserGUID)
+            items = resourceService.GetUsersContacts(UserName, PassWord, _ApplicationGuid, _PlannerUserGUID)
         Catch ex As Exception
             MsgBox("getLPContacts: " & ex.Message)
         End Try
@@ -385,15 +385,15 @@ Partial Public Class XtraFormMain
             Dim adapt As New OleDbDataAdapter(selcomm)
             adapt.Fill(dat)
 
-            Dim ser As LWMinister
+            Dim oMinister As LWMinister
             For Each tmpr As DataRow In dat.Tables(0).Rows
-                ser = New LWMinister
+                oMinister = New LWMinister
                 ' Joining to an empty string turns DBNull columns into empty text.
-                ser.FirstName = "" & tmpr.Item("FirstName")
-                ser.LastName = "" & tmpr.Item("LastName")
+                oMinister.FirstName = "" & tmpr.Item("FirstName")
+                oMinister.LastName = "" & tmpr.Item("LastName")
                 ' The local column is named Sign. It is stored as the minister's abbreviation.
-                ser.Abbreviation = "" & tmpr.Item("Sign")
-                tmplist.Add(ser)
+                oMinister.Abbreviation = "" & tmpr.Item("Sign")
+                tmplist.Add(oMinister)
             Next
 
             connection.Close()
@@ -445,7 +445,7 @@ Partial Public Class XtraFormMain
             getLPLocations = New ResourceItem() {}
             Dim resourceService As New ResourcesService
             resourceService.Url = _PlannerResourcesURL
-            items = resourceService.GetUsersLocations(UserName, PassWord, _ApplicationGUD, _PlannerUserGUID)
+            items = resourceService.GetUsersLocations(UserName, PassWord, _ApplicationGuid, _PlannerUserGUID)
             getLPLocations = items
         Catch ex As Exception
             MsgBox("Error getting locations: " & ex.Message, MsgBoxStyle.Exclamation)
@@ -463,7 +463,7 @@ Partial Public Class XtraFormMain
             getLPOrganizations = Nothing
             Dim resourceService As New ResourcesService
             resourceService.Url = _PlannerResourcesURL
-            items = resourceService.GetUsersOrganizations(UserName, PassWord, _ApplicationGUD, _PlannerUserGUID)
+            items = resourceService.GetUsersOrganizations(UserName, PassWord, _ApplicationGuid, _PlannerUserGUID)
             getLPOrganizations = items
         Catch ex As Exception
             MsgBox("Error getting organizations: " & ex.Message, MsgBoxStyle.Exclamation)
@@ -507,7 +507,7 @@ Partial Public Class XtraFormMain
                 If cRsrc.ResourceCaption = sSelectedText Then
                     cLS = Nothing
                     Try
-                        cLS = resourceService.GetLabels(_UserName, _PassWord, _ApplicationGUD, cRsrc.Organizationid)
+                        cLS = resourceService.GetLabels(_UserName, _PassWord, _ApplicationGuid, cRsrc.Organizationid)
                     Catch ex As Exception
                         MsgBox("Exception in call Service.GetLabels: " & ex.Message & vbNewLine & "Location: " & sSelectedText & vbNewLine & "OrgGUID: " & cRsrc.Organizationid.ToString, MsgBoxStyle.Critical)
                     End Try
@@ -574,17 +574,17 @@ Partial Public Class XtraFormMain
 
             Dim labelDataSet As New DataSet
             Dim connectionString As String
-            Dim colorGuid As ResourceItem
+            Dim oLocation As ResourceItem
 
             connectionString = getLPConnectionString()
             If Len(connectionString) > 0 Then
                 connection = New OleDbConnection(connectionString)
                 connection.Open()
-                For Each colorGuid In _LPLocations
-                    If colorGuid.ResourceCaption = sLocation Then
+                For Each oLocation In _LPLocations
+                    If oLocation.ResourceCaption = sLocation Then
                         ' The match is on GUID text, so the column must hold the hyphenated form
                         ' that Guid.ToString produces.
-                        Dim ColSelectString As String = "SELECT LPLabelColor FROM tbTelsaLiaPlannerColors WHERE LPLocationGuid='" & colorGuid.ResourceId.ToString & "'"
+                        Dim ColSelectString As String = "SELECT LPLabelColor FROM tbTelsaLiaPlannerColors WHERE LPLocationGuid='" & oLocation.ResourceId.ToString & "'"
                         Dim selectCommand As New OleDbCommand(ColSelectString, connection)
                         Dim selectAdapt As New OleDbDataAdapter(selectCommand)
                         Dim tmpr As DataRow

@@ -18,7 +18,7 @@ Partial Public Class XtraFormMain
     ''' strings.
     ''' </summary>
     Private Declare Function GetPrivateProfileStringA Lib "kernel32" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As StringBuilder, ByVal nSize As Int32, ByVal lpFileName As String) As Int32
-    Private _ApplicationGud As New Guid("C2F38915-7F6A-4FFB-AD8E-E25DD0D39DD6")
+    Private _ApplicationGuid As New Guid("C2F38915-7F6A-4FFB-AD8E-E25DD0D39DD6")
     Private _UserName As String
     Private _PassWord As String
     Private _LWIniFile As String
@@ -55,12 +55,12 @@ Partial Public Class XtraFormMain
 
     Private Function ReadINI(ByVal Section As String, ByVal Key As String, ByVal File As String) As String
         Dim sRet As New StringBuilder(256)
-        Dim Default1 = "None"
+        Dim sDefault = "None"
 
         ' The buffer holds 255 characters plus the terminator, so longer values are cut off. A
         ' missing key, section or file yields "None", not an empty string, so a length check does
         ' not detect it.
-        Call GetPrivateProfileStringA(Section, Key, Default1, sRet, sRet.Capacity, File)
+        Call GetPrivateProfileStringA(Section, Key, sDefault, sRet, sRet.Capacity, File)
         Return sRet.ToString()
     End Function
 
@@ -220,7 +220,7 @@ Partial Public Class XtraFormMain
         If bRet Then
             oResourcesService.Url = _PlannerResourcesURL
             Try
-                oTopOrg = CType(oResourcesService.GetTopLevelOrg(_UserName, _PassWord, _ApplicationGud, _PlannerUserGUID), no.medarbeideren.Resources.OrganizationWithAddress)
+                oTopOrg = CType(oResourcesService.GetTopLevelOrg(_UserName, _PassWord, _ApplicationGuid, _PlannerUserGUID), no.medarbeideren.Resources.OrganizationWithAddress)
                 _LWIniFile = resolveLWIniPath()
                 SaveLWSetting("SynchTopOrgGUID", oTopOrg.Id.ToString)
                 bResolved = True
