@@ -236,8 +236,7 @@ Partial Public Class XtraFormMain
         Dim sSearchParam As String = String.Empty
         Dim sSearchParam_M As String = String.Empty
         Cursor.Current = Cursors.WaitCursor
-        Dim sLPConnectionString As String = getLPConnectionString()
-        Dim oDBUtilsLP As DBUtils = New DBUtils(False, sLPConnectionString)
+        Dim oDBUtilsLP As DBUtils = New DBUtils(False, getLPConnectionString())
         Dim oDBUtils As DBUtils = New DBUtils(False, getLWConnectionString())
         Dim dt As DataTable
         For Each r As DataGridViewRow In DataGridView2.Rows
@@ -325,7 +324,6 @@ Partial Public Class XtraFormMain
     End Sub
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles Button5.Click
         If DataGridView3.SelectedRows.Count > 0 Then
-            Dim sEventInfo As String
             ' DataGridView3 is filled by SELECT ID, LPEventGUID, LWEventID, so cell 1 is the
             ' remote event GUID and cell 0 is the local row ID.
             Dim sLPEventUUID As String = DataGridView3.SelectedRows(0).Cells(1).Value
@@ -333,8 +331,7 @@ Partial Public Class XtraFormMain
             Dim _LPEventGUID As Guid = New Guid(sLPEventUUID)
             ' An empty GUID is not sent to the service.
             If _LPEventGUID <> Guid.Empty Then
-                sEventInfo = checkLPEvent(_LPEventGUID)
-                TextBox1.Text = sEventInfo
+                TextBox1.Text = checkLPEvent(_LPEventGUID)
             Else
                 MsgBox("GUID = Guid.Empty...")
             End If
@@ -425,10 +422,10 @@ Partial Public Class XtraFormMain
         If _VersionIsSQL Then
             sql = "UPDATE tbTelsaLiaPlannerActions SET Success = 1 WHERE Success=0"
         Else
-            ' Concatenating CBool values inserts the words True and False, so the Access text
+            ' Concatenating Boolean values inserts the words True and False, so the Access text
             ' reads "SET Success = True WHERE Success=False". The SQL Server branch uses 1 and 0
             ' instead. Every action not yet marked successful is marked successful.
-            sql = "UPDATE tbTelsaLiaPlannerActions SET Success = " & CBool(True) & " WHERE Success=" & CBool(False)
+            sql = "UPDATE tbTelsaLiaPlannerActions SET Success = " & True & " WHERE Success=" & False
         End If
         Dim oConnectionLP As OleDbConnection = Nothing
         Dim oUpdateCmd As OleDbCommand
@@ -516,7 +513,6 @@ Partial Public Class XtraFormMain
         Dim odialog As OpenFileDialog
         Dim sPath As String
         Dim sExistingLWTemplatePath As String
-        Dim oDialogResult As System.Windows.Forms.DialogResult
         odialog = OpenFileDialog1
         With odialog
             ' The first filter entry, *.htm, is the one selected when the dialog opens.
@@ -525,8 +521,7 @@ Partial Public Class XtraFormMain
             .Title = "Select publishing template"
         End With
 
-        oDialogResult = odialog.ShowDialog
-        If oDialogResult = Windows.Forms.DialogResult.OK Then
+        If odialog.ShowDialog = Windows.Forms.DialogResult.OK Then
             sPath = odialog.FileName
             If File.Exists(sPath) = True Then
 

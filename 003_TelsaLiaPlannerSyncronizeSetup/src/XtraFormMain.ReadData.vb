@@ -441,12 +441,10 @@ Partial Public Class XtraFormMain
     Private Function getLPLocations(ByVal UserName As String, PassWord As String) As ResourceItem()
         ' Collects all Resources for a given GUI Agreed to
         Try
-            Dim items As ResourceItem()
             getLPLocations = New ResourceItem() {}
             Dim resourceService As New ResourcesService
             resourceService.Url = _PlannerResourcesURL
-            items = resourceService.GetUsersLocations(UserName, PassWord, _ApplicationGuid, _PlannerUserGUID)
-            getLPLocations = items
+            getLPLocations = resourceService.GetUsersLocations(UserName, PassWord, _ApplicationGuid, _PlannerUserGUID)
         Catch ex As Exception
             MsgBox("Error getting locations: " & ex.Message, MsgBoxStyle.Exclamation)
         End Try
@@ -459,12 +457,10 @@ Partial Public Class XtraFormMain
     Private Function getLPOrganizations(ByVal UserName As String, PassWord As String) As ResourceItem()
         ' Collects all Resources for a given GUI Agreed to
         Try
-            Dim items As ResourceItem()
             getLPOrganizations = Nothing
             Dim resourceService As New ResourcesService
             resourceService.Url = _PlannerResourcesURL
-            items = resourceService.GetUsersOrganizations(UserName, PassWord, _ApplicationGuid, _PlannerUserGUID)
-            getLPOrganizations = items
+            getLPOrganizations = resourceService.GetUsersOrganizations(UserName, PassWord, _ApplicationGuid, _PlannerUserGUID)
         Catch ex As Exception
             MsgBox("Error getting organizations: " & ex.Message, MsgBoxStyle.Exclamation)
         End Try

@@ -443,7 +443,7 @@ Partial Public Class XtraFormMain
                     ' A match needs "LastName, FirstName" to equal the trimmed contact caption
                     ' exactly, including case. The minister's names are not trimmed. LastName
                     ' "Doe" with FirstName "Jane" matches a caption " Doe, Jane ".
-                    If CType(oLWMinister, LWMinister).LastName & ", " & CType(oLWMinister, LWMinister).FirstName = Trim(oLPContact.ResourceCaption) Then
+                    If oLWMinister.LastName & ", " & oLWMinister.FirstName = Trim(oLPContact.ResourceCaption) Then
                         '-- Linked accounts found
                         ListBoxControl4.Items.Add(Trim(oLPContact.ResourceCaption))
                         ListBoxControl5.Items.Add(Trim(oLPContact.ResourceCaption))
@@ -467,7 +467,7 @@ Partial Public Class XtraFormMain
     Private Sub SimpleButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton6.Click
         Try
 
-            Dim iLinkedAccountCount As Integer = MatchingMinisters()
+            MatchingMinisters()
 
         Catch ex As Exception
             MsgBox("SimpleButton6_Click: " & ex.Message)

@@ -68,7 +68,6 @@ Partial Public Class XtraFormMain
         Try
             Dim szConnectionString As String = String.Empty
             Dim srKey As RegistryKey
-            szConnectionString = String.Empty
             Try
                 ' If the subkey is missing, GetValue throws and the exception is swallowed. If
                 ' only the value is missing, the result is Nothing. Either way Len is 0, and the
@@ -118,16 +117,12 @@ Partial Public Class XtraFormMain
     End Function
 
     Private Function resolveServerAddress(ByVal ServerIsapi As String) As Boolean
-        Dim bSucceeded As Boolean
-        Dim szPlannerEventsURL As String = ServerIsapi.Replace("RO/ServerIsapi.dll/bin", "WS/EventsService.asmx")
-        _PlannerEventsURL = szPlannerEventsURL
+        _PlannerEventsURL = ServerIsapi.Replace("RO/ServerIsapi.dll/bin", "WS/EventsService.asmx")
         If log.IsDebugEnabled Then log.Debug("Resolved EventsServiceAddress: " & _PlannerEventsURL)
 
-        Dim szPlannerResourcesURL As String = ServerIsapi.Replace("RO/ServerIsapi.dll/bin", "WS/ResourcesService.asmx")
-        _PlannerResourcesURL = szPlannerResourcesURL
+        _PlannerResourcesURL = ServerIsapi.Replace("RO/ServerIsapi.dll/bin", "WS/ResourcesService.asmx")
         If log.IsDebugEnabled Then log.Debug("Resolved ResourcesServiceAddress: " & _PlannerResourcesURL)
-        bSucceeded = True
-        Return bSucceeded
+        Return True
     End Function
 
     Private Function resolveContext(ByVal currentUserGuid As Guid) As Boolean
@@ -220,7 +215,7 @@ Partial Public Class XtraFormMain
         If bRet Then
             oResourcesService.Url = _PlannerResourcesURL
             Try
-                oTopOrg = CType(oResourcesService.GetTopLevelOrg(_UserName, _PassWord, _ApplicationGuid, _PlannerUserGUID), no.medarbeideren.Resources.OrganizationWithAddress)
+                oTopOrg = oResourcesService.GetTopLevelOrg(_UserName, _PassWord, _ApplicationGuid, _PlannerUserGUID)
                 _LWIniFile = resolveLWIniPath()
                 SaveLWSetting("SynchTopOrgGUID", oTopOrg.Id.ToString)
                 bResolved = True
@@ -457,20 +452,17 @@ Partial Public Class XtraFormMain
         Dim OleDbConnection1 As OleDbConnection
         Dim DataSet1 As DataSet
         Dim DataRow1 As DataRow
-        Dim szConn As String = String.Empty
         Dim szSQL As String = String.Empty
         DataSet1 = New DataSet
         Dim szLWConnectionString As String
         Dim szSetting As String = String.Empty
-        szLWConnectionString = String.Empty
         szLWConnectionString = getLWSystemConnectionString()
         If InStr(szLWConnectionString, "SQLOLEDB") > 0 Then
             bIsSQL = True
         Else
             bIsSQL = False
         End If
-        szConn = szLWConnectionString
-        OleDbConnection1 = New OleDbConnection(szConn)
+        OleDbConnection1 = New OleDbConnection(szLWConnectionString)
         Try
             szSQL = "SELECT pValue FROM tbOptions WHERE pName = ?"
             Dim OleDbCommand1 As New OleDbCommand(szSQL, OleDbConnection1)
