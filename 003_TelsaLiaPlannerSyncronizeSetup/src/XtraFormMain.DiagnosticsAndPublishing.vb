@@ -127,9 +127,9 @@ Partial Public Class XtraFormMain
         Dim iResult As Integer
         Dim iUserLinkToDelete As Integer
         iResult = MsgBox("Are you sure you want to delete this user link?", vbOKCancel)
-        ' MsgBox returns 1 for OK, so Cancel, or no selected row, leaves the links in place. The
+        ' Only OK deletes, so Cancel, or no selected row, leaves the links in place. The
         ' user grid is reloaded after the delete.
-        If iResult = 1 AndAlso DataGridView1.SelectedRows.Count > 0 Then
+        If iResult = MsgBoxResult.Ok AndAlso DataGridView1.SelectedRows.Count > 0 Then
             ' delete link
             iUserLinkToDelete = DataGridView1.SelectedRows(0).Cells(0).Value
             DeleteUserLink(iUserLinkToDelete)
@@ -192,11 +192,11 @@ Partial Public Class XtraFormMain
                 If sLocation.Length = 0 Then sLocation = "LOCATION IS MISSING"
                 If sContacts.Length = 0 Then sContacts = "CONTACTS ARE MISSING"
 
-                sEventInfo = "DATE: " & Chr(13) & Chr(10)
+                sEventInfo = "DATE: " & vbCrLf
                 sEventInfo &= oLPEvent.StartDateTime.ToString
-                sEventInfo &= Chr(13) & Chr(10) & "SUBJECT:" & Chr(13) & Chr(10) & oLPEvent.EventSubject
-                sEventInfo &= Chr(13) & Chr(10) & sOrganization & Chr(13) & Chr(10) & sLocation
-                sEventInfo &= Chr(13) & Chr(10) & sContacts
+                sEventInfo &= vbCrLf & "SUBJECT:" & vbCrLf & oLPEvent.EventSubject
+                sEventInfo &= vbCrLf & sOrganization & vbCrLf & sLocation
+                sEventInfo &= vbCrLf & sContacts
             Else
                 MsgBox("Event NOT found in TelsaLia Planner")
             End If

@@ -205,10 +205,10 @@ Partial Public Class XtraFormMain
                 Dim sSystemFile As String = ReadINI("Files", "SystemFile", _LWIniFile)
                 If Len(sSystemFile) > 0 Then
                     If File.Exists(sSystemFile) Then
-                        ' Chr(34) quotes the path so a file name with spaces or semicolons stays
+                        ' The quotes keep a file name with spaces or semicolons as
                         ' one Data Source value. If the file is missing, strConn stays empty and
                         ' Open below throws into the message box.
-                        strConn = "Data Source=" & Chr(34) & sSystemFile & Chr(34) & ";Provider=Microsoft.Jet.OLEDB.4.0"
+                        strConn = "Data Source=" & ControlChars.Quote & sSystemFile & ControlChars.Quote & ";Provider=Microsoft.Jet.OLEDB.4.0"
                     End If
                 End If
             End If
@@ -260,7 +260,7 @@ Partial Public Class XtraFormMain
                 Dim sSystemFile As String = ReadINI("Files", "SystemFile", _LWIniFile)
                 If Len(sSystemFile) > 0 Then
                     If File.Exists(sSystemFile) Then
-                        strConn = "Data Source=" & Chr(34) & sSystemFile & Chr(34) & ";Provider=Microsoft.Jet.OLEDB.4.0"
+                        strConn = "Data Source=" & ControlChars.Quote & sSystemFile & ControlChars.Quote & ";Provider=Microsoft.Jet.OLEDB.4.0"
                     End If
                 End If
             End If
@@ -317,7 +317,7 @@ Partial Public Class XtraFormMain
                 Dim sSystemFile As String = ReadINI("Files", "SystemFile", _LWIniFile)
                 If Len(sSystemFile) > 0 Then
                     If File.Exists(sSystemFile) Then
-                        strConn = "Data Source=" & Chr(34) & sSystemFile & Chr(34) & ";Provider=Microsoft.Jet.OLEDB.4.0"
+                        strConn = "Data Source=" & ControlChars.Quote & sSystemFile & ControlChars.Quote & ";Provider=Microsoft.Jet.OLEDB.4.0"
                     End If
                 End If
             End If
@@ -636,7 +636,7 @@ Partial Public Class XtraFormMain
                     Dim wrkPath As String = Path.GetDirectoryName(sPlanFile)
                     Dim wrkAccessDb As String = wrkPath & "\LP SYNCH.MDB"
                     If File.Exists(wrkAccessDb) Then
-                        szPlannerConnection = "Data Source=" & Chr(34) & wrkAccessDb & Chr(34) & ";Provider=Microsoft.Jet.OLEDB.4.0"
+                        szPlannerConnection = "Data Source=" & ControlChars.Quote & wrkAccessDb & ControlChars.Quote & ";Provider=Microsoft.Jet.OLEDB.4.0"
                     End If
                 End If
 
