@@ -246,7 +246,7 @@ Partial Public Class XtraFormMain
             sql = "SELECT COUNT(LWEventID) FROM tbTelsaLiaPlannerEvents WHERE LWEventID=" & iLWEventID
             iCnt = oDBUtilsLP.LoadScalar(Of Integer)(sql)
 
-            ' A count above 1 means the event is linked more than once; a count of 0 (at 257)
+            ' A count above 1 means the event is linked more than once; a count of 0
             ' means it has no link. A count of exactly 1 lands in neither list. For example,
             ' events 7 (count 2) and 9 (count 0) give " WHERE LWEventID=7" and " WHERE
             ' LWEventID=9".

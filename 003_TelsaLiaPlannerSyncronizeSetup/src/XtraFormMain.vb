@@ -71,7 +71,7 @@ Partial Public Class XtraFormMain
             Try
                 ' If the subkey is missing, GetValue throws and the exception is swallowed. If
                 ' only the value is missing, the result is Nothing. Either way Len is 0, and the
-                ' LocalMachine key is tried at 79.
+                ' LocalMachine key is tried below.
                 srKey = Registry.CurrentUser.OpenSubKey("Software\Fenlatia Data AS\TelsaLia Worship\Settings\Databases", False)
                 szConnectionString = srKey.GetValue("DNS")
                 srKey.Close()
@@ -196,7 +196,7 @@ Partial Public Class XtraFormMain
                 End If
             Else
                 ' This branch is reached for zero contexts as well as one. With zero, indexing (0)
-                ' throws, the exception is logged at 192, and bRet stays False.
+                ' throws, the exception is logged below, and bRet stays False.
                 If resolveServerAddress(oContextsForUser(0).ContextAddresses(0)) Then
                     _PlannerUserGUID = oContextsForUser(0).PlannerUserId
                     _sContextName = oContextsForUser(0).ContextName
@@ -211,7 +211,7 @@ Partial Public Class XtraFormMain
         ' _LWIniFile is assigned only here, after a context is chosen. The INI reads in
         ' currentSynchSetting, readLWOption and the template path depend on it, so resolveContext
         ' must succeed before them. Saving the top organisation makes the next login take the
-        ' saved-context path at 139.
+        ' saved-context path above.
         If bRet Then
             oResourcesService.Url = _PlannerResourcesURL
             Try
@@ -265,7 +265,7 @@ Partial Public Class XtraFormMain
             If CurrentUserGuid = Guid.Empty Then
                 If log.IsDebugEnabled Then log.Debug("XtraFormMain: checkSSO returned no valid user...")
                 MsgBox(My.Resources.UIResources.LogOnRejected, MsgBoxStyle.Exclamation)
-                ' Exit Try jumps to 306, so the wait cursor and status label are still reset.
+                ' Exit Try jumps past the handler, so the wait cursor and status label are still reset.
                 Exit Try
             Else
                 _CurrentUserGUID = CurrentUserGuid
@@ -277,7 +277,7 @@ Partial Public Class XtraFormMain
                 LabelControl5.Text = szUserName
                 If readData(szUserName, szPassWord) Then
                     ' Raised while the check boxes below are set from stored values. It is cleared
-                    ' at 308 on every path after the Try.
+                    ' on every path after the Try.
                     mbEatCheckEvent = True
                     ' Pages 2 to 7 stay disabled until login, context and readData all succeed.
                     ' The tab control must have at least eight pages or Item throws.
@@ -445,7 +445,7 @@ Partial Public Class XtraFormMain
     ''' <summary>
     ''' The connection string comes from getLWSystemConnectionString, not from _VersionIsSQL, and
     ''' here the SQLOLEDB provider text is what marks it as SQL. Returns an empty string when the
-    ''' row is missing or the read fails, and resolveContext relies on that at 139.
+    ''' row is missing or the read fails, and resolveContext relies on that for SynchTopOrgGUID.
     ''' </summary>
     Private Function readSavedLWSetting(ByVal szSettingName As String) As String
         Dim bIsSQL As Boolean
