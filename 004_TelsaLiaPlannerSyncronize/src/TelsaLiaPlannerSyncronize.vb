@@ -28,8 +28,7 @@ Public Class TelsaLiaPlannerSyncronize
     Private _User As cUser
 
     ''' <summary>
-    ''' Values of the Action column in tbTelsaLiaPlannerActions. UpdateAssignedResources and
-    ''' createContentForWEBPublishing also take 1 and 3 as plain literals.
+    ''' Values of the Action column in tbTelsaLiaPlannerActions.
     ''' </summary>
     Const LWActionNew As Integer = 1
     Const LWActionNewDetailPlan As Integer = 2
@@ -856,9 +855,9 @@ Public Class TelsaLiaPlannerSyncronize
 
                                     End Try
 
-                                    ' 1 is LWActionNew, the only action UpdateAssignedResources
+                                    ' LWActionNew is the only action UpdateAssignedResources
                                     ' accepts. The edit paths pass it too.
-                                    UpdateAssignedResources(ReturnGUID, row, 1, ResourcesToAssign, connection)
+                                    UpdateAssignedResources(ReturnGUID, row, LWActionNew, ResourcesToAssign, connection)
 
 
                                 End If
@@ -964,7 +963,7 @@ Public Class TelsaLiaPlannerSyncronize
                                     MsgBox("ProcessAction: Error assigning resources: " & ex.Message, MsgBoxStyle.Critical)
                                 End Try
 
-                                UpdateAssignedResources(EventGuid, row, 1, ResourcesToAssign, connection)
+                                UpdateAssignedResources(EventGuid, row, LWActionNew, ResourcesToAssign, connection)
 
 
                             End If
@@ -1102,14 +1101,14 @@ Public Class TelsaLiaPlannerSyncronize
 
                                     End Try
 
-                                    UpdateAssignedResources(ReturnGUID, row, 1, ResourcesToAssign, connection)
+                                    UpdateAssignedResources(ReturnGUID, row, LWActionNew, ResourcesToAssign, connection)
 
 
                                 End If
 
                                 ' Publishing and the baptism extension run only when the create
                                 ' returned a GUID.
-                                createContentForWEBPublishing(bDoWEBPublishing, ResourceService, ReturnGUID, row("LWID"), 1, SyncMinisters.LWSheduledMinisters)
+                                createContentForWEBPublishing(bDoWEBPublishing, ResourceService, ReturnGUID, row("LWID"), LWActionNew, SyncMinisters.LWSheduledMinisters)
                                 resolveBaptizm(row("LWID"), ResourceService, ReturnGUID)
 
                             End If
@@ -1227,14 +1226,14 @@ Public Class TelsaLiaPlannerSyncronize
                                     End If
                                 End Try
 
-                                UpdateAssignedResources(EventGuid, row, 1, ResourcesToAssign, connection)
+                                UpdateAssignedResources(EventGuid, row, LWActionNew, ResourcesToAssign, connection)
 
 
                             End If
                             ' bDoWEBPublishing is never set on the Edit path, so edits are not
-                            ' held back from publishing. Action 3 only rebuilds templated content
-                            ' and never calls PublishOrUnpublishEvent.
-                            createContentForWEBPublishing(bDoWEBPublishing, ResourceService, EventGuid, row("LWID"), 3, SyncMinisters.LWSheduledMinisters)
+                            ' held back from publishing. LWActionEdit only rebuilds templated
+                            ' content and never calls PublishOrUnpublishEvent.
+                            createContentForWEBPublishing(bDoWEBPublishing, ResourceService, EventGuid, row("LWID"), LWActionEdit, SyncMinisters.LWSheduledMinisters)
                             resolveBaptizm(row("LWID"), ResourceService, EventGuid)
 
                         End If
@@ -1347,7 +1346,7 @@ Public Class TelsaLiaPlannerSyncronize
     End Function
     ''' <summary>
     ''' Publishes an event to the web according to the PublishToWeb and UseTemplatePublishingDetails
-    ''' options in tbOptions. Action 1 (new) publishes the event. Other actions publish nothing
+    ''' options in tbOptions. LWActionNew publishes the event. Other actions publish nothing
     ''' themselves and only rebuild templated content. Nothing happens when bDoNotPublishToWeb is
     ''' True or PublishToWeb is not "1".
     ''' </summary>
@@ -1375,7 +1374,7 @@ Public Class TelsaLiaPlannerSyncronize
             End If
 
             ' The event is published before its templated content is built.
-            If Action = 1 Then
+            If Action = LWActionNew Then
                 EventService.PublishOrUnpublishEvent(_User.LPUserName, _User.LPPassWord, _LWProductGuid, EventGuid, True, "")
             End If
 
@@ -1389,7 +1388,7 @@ Public Class TelsaLiaPlannerSyncronize
             PublishToWeb = WebPublish.DoPublish()
 
         Else
-            If Action = 1 Then
+            If Action = LWActionNew Then
                 If log.IsDebugEnabled Then
                     log.Debug("Publishing WITHOUT content...")
                 End If
@@ -2194,7 +2193,7 @@ Public Class TelsaLiaPlannerSyncronize
 #End Region
 
     ''' <summary>
-    ''' Pulls planner changes back into the local plan for every created service (Action 1, already
+    ''' Pulls planner changes back into the local plan for every created service (LWActionNew, already
     ''' synced) starting today or later. Planner reads are batched, and checks can be limited to the
     ''' services shown by the user's saved query. For each row it then either updates date, time,
     ''' location and ministers, or, when the planner no longer has the event, asks whether to
@@ -2241,7 +2240,7 @@ Public Class TelsaLiaPlannerSyncronize
 
 
             'Search for all records from today and later.
-            sSQLString = "SELECT * FROM tbTelsaLiaPlannerActions WHERE StartDateTime >= " & sSQLDateString & " AND Action = " & 1 & " AND Success <> 0"
+            sSQLString = "SELECT * FROM tbTelsaLiaPlannerActions WHERE StartDateTime >= " & sSQLDateString & " AND Action = " & LWActionNew & " AND Success <> 0"
 
 
             LWDataset = New DataSet
@@ -2554,7 +2553,7 @@ Public Class TelsaLiaPlannerSyncronize
             End If
 
             'Search for all records from today and later.
-            sQuery = "SELECT * FROM tbTelsaLiaPlannerActions WHERE StartDateTime >= " & sSQLDateString & " AND Action = " & 1 & " AND Success <> 0"
+            sQuery = "SELECT * FROM tbTelsaLiaPlannerActions WHERE StartDateTime >= " & sSQLDateString & " AND Action = " & LWActionNew & " AND Success <> 0"
 
             Dim command As OleDb.OleDbCommand = New OleDb.OleDbCommand(sQuery, connection)
             Dim Adapter As OleDb.OleDbDataAdapter = New OleDb.OleDbDataAdapter(command)
@@ -2755,7 +2754,7 @@ Public Class TelsaLiaPlannerSyncronize
                         ' Only the New action is re-queued. Processing it creates a fresh event
                         ' and a new mapping, which getEventGuid prefers through its descending ID
                         ' order.
-                        sQuery = "UPDATE tbTelsaLiaPlannerActions SET Success = 0 WHERE LWID=" & LWEventID & " AND Action = " & 1
+                        sQuery = "UPDATE tbTelsaLiaPlannerActions SET Success = 0 WHERE LWID=" & LWEventID & " AND Action = " & LWActionNew
                         LWCommand = New OleDb.OleDbCommand(sQuery, connection)
                         LWCommand.CommandText = sQuery
                         LWCommand.ExecuteNonQuery()
