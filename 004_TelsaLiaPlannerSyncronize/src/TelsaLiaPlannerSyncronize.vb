@@ -774,7 +774,7 @@ Public Class TelsaLiaPlannerSyncronize
     Private Function ProcessLabSakAction(ByVal row As System.Data.DataRow, ByVal LPGroups As no.medarbeideren.Resources.ResourceItem(), ByVal LPLocations As no.medarbeideren.Resources.ResourceItem(), ByVal LPOrganizations As no.medarbeideren.Resources.ResourceItem(), ByVal connection As System.Data.OleDb.OleDbConnection) As Boolean
 
         Dim ReturnGUID As System.Guid
-        Dim ResourceService As New no.medarbeideren.Events.EventsService
+        Dim EventService As New no.medarbeideren.Events.EventsService
         Dim EventGuid As System.Guid
         Dim ResourcesToAssign As New System.Collections.Generic.List(Of no.medarbeideren.Events.ResourceItem)
         Dim EventLocation As no.medarbeideren.Events.ResourceItem
@@ -789,7 +789,7 @@ Public Class TelsaLiaPlannerSyncronize
 
         Try
 
-            ResourceService.Url = _PlannerEventsURL
+            EventService.Url = _PlannerEventsURL
 
             ' The message goes to the service as UTF-8 bytes. A NULL column leaves it Nothing.
             If row.Item("EventMessage") IsNot DBNull.Value Then
@@ -826,7 +826,7 @@ Public Class TelsaLiaPlannerSyncronize
 
                             ' The end time is the start plus DefaultTimeLength minutes; 19:00 with
                             ' 70 gives 20:10.
-                            ReturnGUID = ResourceService.CreateEvent(_User.LPUserName, _User.LPPassWord, _ProductGuid, row("EventSubject"), row("StartDateTime"), row("StartDateTime").AddMinutes(DefaultTimeLength), cPlannerLabel.ColorID, cPlannerLabel.Color, EventMessage, False, False, False)
+                            ReturnGUID = EventService.CreateEvent(_User.LPUserName, _User.LPPassWord, _ProductGuid, row("EventSubject"), row("StartDateTime"), row("StartDateTime").AddMinutes(DefaultTimeLength), cPlannerLabel.ColorID, cPlannerLabel.Color, EventMessage, False, False, False)
                             ' The mapping is written before the GUID is checked, so a failed
                             ' create still records Guid.Empty for this LWID.
                             saveLPEventGuid(ReturnGUID, row("ID"), row("LWID"), connection)
@@ -850,7 +850,7 @@ Public Class TelsaLiaPlannerSyncronize
                                     Try
                                         ' An exception from the assignment is swallowed, and the
                                         ' local record below is written either way.
-                                        ResourceService.AssignResources(_User.LPUserName, _User.LPPassWord, ReturnGUID, ResourcesToAssign.ToArray, _ProductGuid)
+                                        EventService.AssignResources(_User.LPUserName, _User.LPPassWord, ReturnGUID, ResourcesToAssign.ToArray, _ProductGuid)
                                     Catch ex As Exception
 
                                     End Try
@@ -901,7 +901,7 @@ Public Class TelsaLiaPlannerSyncronize
 
                         Try
                             If Not bCancelEvent Then
-                                ResourceService.UpdateEvent(_User.LPUserName, _User.LPPassWord, _ProductGuid, EventGuid, row("StartDateTime"), row("StartDateTime").AddMinutes(DefaultTimeLength), row("EventSubject"), cPlannerLabel.ColorID, cPlannerLabel.Color, False, EventMessage, False)
+                                EventService.UpdateEvent(_User.LPUserName, _User.LPPassWord, _ProductGuid, EventGuid, row("StartDateTime"), row("StartDateTime").AddMinutes(DefaultTimeLength), row("EventSubject"), cPlannerLabel.ColorID, cPlannerLabel.Color, False, EventMessage, False)
                                 bSuccess = True
                             End If
                         Catch ex As Exception
@@ -921,7 +921,7 @@ Public Class TelsaLiaPlannerSyncronize
                                 ' planner, so only resources this sync recorded are unassigned.
                                 ResourcesToAssign = getAllAssignedResources(row("LWID"), connection)
                                 If ResourcesToAssign IsNot Nothing Then
-                                    ResourceService.UnassignResources(_User.LPUserName, _User.LPPassWord, EventGuid, ResourcesToAssign.ToArray, _LSProductGuid)
+                                    EventService.UnassignResources(_User.LPUserName, _User.LPPassWord, EventGuid, ResourcesToAssign.ToArray, _LSProductGuid)
                                 End If
 
                                 ' The local records are cleared only if the unassign call returns
@@ -957,7 +957,7 @@ Public Class TelsaLiaPlannerSyncronize
 
                             If ResourcesToAssign.Count > 0 Then
                                 Try
-                                    ResourceService.AssignResources(_User.LPUserName, _User.LPPassWord, EventGuid, ResourcesToAssign.ToArray, _LSProductGuid)
+                                    EventService.AssignResources(_User.LPUserName, _User.LPPassWord, EventGuid, ResourcesToAssign.ToArray, _LSProductGuid)
 
                                 Catch ex As Exception
                                     MsgBox("ProcessAction: Error assigning resources: " & ex.Message, MsgBoxStyle.Critical)
@@ -988,7 +988,7 @@ Public Class TelsaLiaPlannerSyncronize
                     EventGuid = getEventGuid(row("LWID"), connection)
                     If EventGuid <> Guid.Empty Then
                         Try
-                            ResourceService.DeleteEvent(_User.LPUserName, _User.LPPassWord, _LSProductGuid, EventGuid)
+                            EventService.DeleteEvent(_User.LPUserName, _User.LPPassWord, _LSProductGuid, EventGuid)
 
                         Catch ex As Exception
                             MsgBox("ProcessAction: Error deleting event: " & ex.Message, MsgBoxStyle.Critical)
@@ -1025,7 +1025,7 @@ Public Class TelsaLiaPlannerSyncronize
 
 
         Dim ReturnGUID As System.Guid
-        Dim ResourceService As New no.medarbeideren.Events.EventsService
+        Dim EventService As New no.medarbeideren.Events.EventsService
         Dim EventGuid As System.Guid
         Dim ResourcesToAssign As New System.Collections.Generic.List(Of no.medarbeideren.Events.ResourceItem)
         Dim EventLocation As no.medarbeideren.Events.ResourceItem
@@ -1036,12 +1036,12 @@ Public Class TelsaLiaPlannerSyncronize
         Dim EventMessage As Byte() = Nothing
         Dim ChurchOrg As no.medarbeideren.Events.ResourceItem
         Dim SyncMinisters As TelsaLiaSyncMinisters
-        Dim bDoWEBPublishing As Boolean
+        Dim bDoNotPublishToWeb As Boolean
         Dim bUpdateEvent As Boolean
 
         Try
 
-            ResourceService.Url = _PlannerEventsURL
+            EventService.Url = _PlannerEventsURL
 
             If row.Item("EventMessage") IsNot DBNull.Value Then
                 EventMessage = System.Text.Encoding.UTF8.GetBytes("" & row.Item("EventMessage"))
@@ -1059,12 +1059,10 @@ Public Class TelsaLiaPlannerSyncronize
                             If Not EventLocation Is Nothing Then
                                 cPlannerLabel = getLocationLabel(EventLocation, row("EventLabelColor"), connection)
                             Else
-                                ' True here suppresses publishing, because this flag is passed as
-                                ' createContentForWEBPublishing's bDoNotPublishToWeb. A new event
-                                ' whose location is not among the user's planner locations is
-                                ' still created, but without a location resource and without being
-                                ' published.
-                                bDoWEBPublishing = True
+                                ' A new event whose location is not among the user's planner
+                                ' locations is still created, but without a location resource and
+                                ' without being published.
+                                bDoNotPublishToWeb = True
                                 cPlannerLabel.Color = row("EventLabelColor")
                             End If
                         Else
@@ -1074,7 +1072,7 @@ Public Class TelsaLiaPlannerSyncronize
                         If Not bDoNotAddEvent Then
 
                             DefaultTimeLength = getDefaultTimeLength(connection)
-                            ReturnGUID = ResourceService.CreateEvent(_User.LPUserName, _User.LPPassWord, _LWProductGuid, row("EventSubject"), row("StartDateTime"), row("StartDateTime").AddMinutes(DefaultTimeLength), cPlannerLabel.ColorID, cPlannerLabel.Color, EventMessage, False, False, False)
+                            ReturnGUID = EventService.CreateEvent(_User.LPUserName, _User.LPPassWord, _LWProductGuid, row("EventSubject"), row("StartDateTime"), row("StartDateTime").AddMinutes(DefaultTimeLength), cPlannerLabel.ColorID, cPlannerLabel.Color, EventMessage, False, False, False)
                             saveLPEventGuid(ReturnGUID, row("ID"), row("LWID"), connection)
                             If ReturnGUID <> Guid.Empty Then
                                 If Not EventLocation Is Nothing Then
@@ -1095,7 +1093,7 @@ Public Class TelsaLiaPlannerSyncronize
 
                                 If ResourcesToAssign.Count > 0 Then
                                     Try
-                                        ResourceService.AssignResources(_User.LPUserName, _User.LPPassWord, ReturnGUID, ResourcesToAssign.ToArray, _LWProductGuid)
+                                        EventService.AssignResources(_User.LPUserName, _User.LPPassWord, ReturnGUID, ResourcesToAssign.ToArray, _LWProductGuid)
                                     Catch ex As Exception
                                         If log.IsDebugEnabled() Then log.Debug("Error assigning resources (Action: NEW): " & ex.Message)
 
@@ -1108,8 +1106,8 @@ Public Class TelsaLiaPlannerSyncronize
 
                                 ' Publishing and the baptism extension run only when the create
                                 ' returned a GUID.
-                                createContentForWEBPublishing(bDoWEBPublishing, ResourceService, ReturnGUID, row("LWID"), LWActionNew, SyncMinisters.LWSheduledMinisters)
-                                resolveBaptizm(row("LWID"), ResourceService, ReturnGUID)
+                                createContentForWEBPublishing(bDoNotPublishToWeb, EventService, ReturnGUID, row("LWID"), LWActionNew, SyncMinisters.LWSheduledMinisters)
+                                resolveBaptizm(row("LWID"), EventService, ReturnGUID)
 
                             End If
                         Else
@@ -1155,7 +1153,7 @@ Public Class TelsaLiaPlannerSyncronize
                                 ' still closed below.
                                 If row("StartDateTime") IsNot DBNull.Value Then
 
-                                    ResourceService.UpdateEvent(_User.LPUserName, _User.LPPassWord, _LWProductGuid, EventGuid, row("StartDateTime"), row("StartDateTime").AddMinutes(DefaultTimeLength), row("EventSubject"), cPlannerLabel.ColorID, cPlannerLabel.Color, False, EventMessage, False)
+                                    EventService.UpdateEvent(_User.LPUserName, _User.LPPassWord, _LWProductGuid, EventGuid, row("StartDateTime"), row("StartDateTime").AddMinutes(DefaultTimeLength), row("EventSubject"), cPlannerLabel.ColorID, cPlannerLabel.Color, False, EventMessage, False)
                                     bUpdateEvent = True
                                 Else
                                     If log.IsDebugEnabled Then
@@ -1184,7 +1182,7 @@ Public Class TelsaLiaPlannerSyncronize
                                 ' getAllAssignedResources returns Nothing rather than an empty
                                 ' list when nothing is recorded for the event.
                                 If ResourcesToAssign IsNot Nothing Then
-                                    ResourceService.UnassignResources(_User.LPUserName, _User.LPPassWord, EventGuid, ResourcesToAssign.ToArray, _LWProductGuid)
+                                    EventService.UnassignResources(_User.LPUserName, _User.LPPassWord, EventGuid, ResourcesToAssign.ToArray, _LWProductGuid)
                                 End If
 
                                 deleteAssignedLWRecords(row("LWID"), connection)
@@ -1217,7 +1215,7 @@ Public Class TelsaLiaPlannerSyncronize
 
                             If ResourcesToAssign.Count > 0 Then
                                 Try
-                                    ResourceService.AssignResources(_User.LPUserName, _User.LPPassWord, EventGuid, ResourcesToAssign.ToArray, _LWProductGuid)
+                                    EventService.AssignResources(_User.LPUserName, _User.LPPassWord, EventGuid, ResourcesToAssign.ToArray, _LWProductGuid)
 
                                 Catch ex As Exception
                                     MsgBox("ProcessAction: Error assigning resources: " & ex.Message, MsgBoxStyle.Critical)
@@ -1230,11 +1228,11 @@ Public Class TelsaLiaPlannerSyncronize
 
 
                             End If
-                            ' bDoWEBPublishing is never set on the Edit path, so edits are not
+                            ' bDoNotPublishToWeb is never set on the Edit path, so edits are not
                             ' held back from publishing. LWActionEdit only rebuilds templated
                             ' content and never calls PublishOrUnpublishEvent.
-                            createContentForWEBPublishing(bDoWEBPublishing, ResourceService, EventGuid, row("LWID"), LWActionEdit, SyncMinisters.LWSheduledMinisters)
-                            resolveBaptizm(row("LWID"), ResourceService, EventGuid)
+                            createContentForWEBPublishing(bDoNotPublishToWeb, EventService, EventGuid, row("LWID"), LWActionEdit, SyncMinisters.LWSheduledMinisters)
+                            resolveBaptizm(row("LWID"), EventService, EventGuid)
 
                         End If
 
@@ -1278,7 +1276,7 @@ Public Class TelsaLiaPlannerSyncronize
                                 ' A NULL StartDateTime throws here. saveEditActionInfo is inside
                                 ' the same Try, so the action keeps the Success mark set by
                                 ' doLPSynch but gets no LPEventGuid or Prosessed time.
-                                ResourceService.UpdateEvent(_User.LPUserName, _User.LPPassWord, _LWProductGuid, EventGuid, row("StartDateTime"), row("StartDateTime").AddMinutes(DefaultTimeLength), row("EventSubject"), cPlannerLabel.ColorID, cPlannerLabel.Color, False, EventMessage, False)
+                                EventService.UpdateEvent(_User.LPUserName, _User.LPPassWord, _LWProductGuid, EventGuid, row("StartDateTime"), row("StartDateTime").AddMinutes(DefaultTimeLength), row("EventSubject"), cPlannerLabel.ColorID, cPlannerLabel.Color, False, EventMessage, False)
                             End If
                             saveEditActionInfo(row("ID"), EventGuid, connection)
 
@@ -1311,7 +1309,7 @@ Public Class TelsaLiaPlannerSyncronize
                     EventGuid = getEventGuid(row("LWID"), connection)
                     If EventGuid <> Guid.Empty Then
                         Try
-                            ResourceService.DeleteEvent(_User.LPUserName, _User.LPPassWord, _LWProductGuid, EventGuid)
+                            EventService.DeleteEvent(_User.LPUserName, _User.LPPassWord, _LWProductGuid, EventGuid)
 
                         Catch ex As Exception
                             MsgBox("ProcessAction: Error deleting event: " & ex.Message, MsgBoxStyle.Critical)
@@ -1521,14 +1519,14 @@ Public Class TelsaLiaPlannerSyncronize
     ''' </summary>
     Private Function getEventLabel(ByVal CurrentEventGuid As System.Guid, ByVal iDefaultColor As Integer) As Integer
 
-        Dim ResourceService As no.medarbeideren.Events.EventsService = New no.medarbeideren.Events.EventsService
+        Dim EventService As no.medarbeideren.Events.EventsService = New no.medarbeideren.Events.EventsService
         Dim rc As no.medarbeideren.Events.EventSerialized = Nothing
         Dim Label As Integer
 
-        ResourceService.Url = _PlannerEventsURL
+        EventService.Url = _PlannerEventsURL
 
         Try
-            rc = ResourceService.GetEvent(_User.LPUserName, _User.LPPassWord, _LWProductGuid, CurrentEventGuid)
+            rc = EventService.GetEvent(_User.LPUserName, _User.LPPassWord, _LWProductGuid, CurrentEventGuid)
         Catch ex As Exception
             MsgBox("Error reading...")
 
@@ -2207,7 +2205,7 @@ Public Class TelsaLiaPlannerSyncronize
         Dim LPService As no.medarbeideren.Events.EventsService = New no.medarbeideren.Events.EventsService
         Dim LPEvent As no.medarbeideren.Events.EventSerialized = Nothing
         Dim LWDataSet2 As DataSet = New DataSet
-        Dim LWServices As System.Collections.Generic.List(Of String) = New List(Of String)
+        Dim LWLocations As System.Collections.Generic.List(Of String) = New List(Of String)
         Dim bServiceIsDisplayed As Boolean
         Dim LWServiceQuery As String = String.Empty
         Dim bUseSQLFilter As Boolean
@@ -2318,7 +2316,7 @@ Public Class TelsaLiaPlannerSyncronize
             End If
 
 
-            LWServices = getLWLocations(lwConnection)
+            LWLocations = getLWLocations(lwConnection)
             LWEventsList = New System.Collections.Generic.List(Of System.Guid())
             Try
                 ' i counts the ids in the current batch, and a batch is flushed when it reaches
@@ -2489,7 +2487,7 @@ Public Class TelsaLiaPlannerSyncronize
                             log.Debug("checkLocationAccess = TRUE LWID: " & row("LWID") & " - " & row("Location") & " - " & row("StartDateTime"))
                         End If
 
-                        checkLWEvent(row("LWID"), LPEvent, lwConnection, LWServices, LPContacts)
+                        checkLWEvent(row("LWID"), LPEvent, lwConnection, LWLocations, LPContacts)
                     Else
                         If log.IsDebugEnabled Then
                             log.Debug("checkLocationAccess = FALSE LWID: " & row("LWID") & " - " & row("Location") & " - " & row("StartDateTime"))
@@ -2820,7 +2818,7 @@ Public Class TelsaLiaPlannerSyncronize
         Dim preLPEventResource As no.medarbeideren.Events.ResourceItem
         Dim sLWEventLocation As String = String.Empty
         Dim sLPEventLocation As no.medarbeideren.Events.ResourceItem
-        Dim szLWLocation As String
+        Dim sFormattedStartDate As String
         Dim SyncMinisters As TelsaLiaSyncMinisters
         Dim bHasChangedMinisters As Boolean
 
@@ -2844,15 +2842,15 @@ Public Class TelsaLiaPlannerSyncronize
                     Try
                         If IsSQL(_LWPlanConnectionString) Then
                             Dim SQLDateString As String = "'" & LPEvent.StartDateTime.ToString("yyyyMMdd") & "'"
-                            szLWLocation = SQLDateString
+                            sFormattedStartDate = SQLDateString
                         Else
                             Dim SQLDateString As String = "#" & Format(LPEvent.StartDateTime, "yyyy") & "-" & Format(LPEvent.StartDateTime, "MM") & "-" & Format(LPEvent.StartDateTime, "dd") & "#"
-                            szLWLocation = SQLDateString
+                            sFormattedStartDate = SQLDateString
                         End If
 
                         ' The literal is 'yyyyMMdd' for SQL Server, which it reads regardless of
                         ' language settings, and #yyyy-MM-dd# for Access.
-                        sQuery = "UPDATE tbMainPlan SET [Date] = " & szLWLocation & " WHERE ID=" & LWEventID
+                        sQuery = "UPDATE tbMainPlan SET [Date] = " & sFormattedStartDate & " WHERE ID=" & LWEventID
 
                         command = New OleDb.OleDbCommand(sQuery, LWPlanconnection)
                         command.CommandText = sQuery
@@ -2977,7 +2975,7 @@ Public Class TelsaLiaPlannerSyncronize
         Dim LSCurrentDate As Date
         Dim LSCurrentTime As Date
         Dim sQuery As String
-        Dim sFormatedStarTime As String
+        Dim sFormattedStartDate As String
         Dim sLPStarTime As String
         Dim sLPEventLocation As String
         Dim ResourcesToAssign As System.Collections.Generic.List(Of no.medarbeideren.Events.ResourceItem) = New System.Collections.Generic.List(Of no.medarbeideren.Events.ResourceItem)
@@ -3011,14 +3009,14 @@ Public Class TelsaLiaPlannerSyncronize
                     Try
                         If IsSQL(_LWPlanConnectionString) Then
                             Dim SQLDateString As String = "'" & LPEvent.StartDateTime.ToString("yyyyMMdd") & "'"
-                            sFormatedStarTime = SQLDateString
+                            sFormattedStartDate = SQLDateString
                         Else
                             Dim SQLDateString As String = "#" & Format(LPEvent.StartDateTime, "yyyy") & "-" & Format(LPEvent.StartDateTime, "MM") & "-" & Format(LPEvent.StartDateTime, "dd") & "#"
-                            sFormatedStarTime = SQLDateString
+                            sFormattedStartDate = SQLDateString
                         End If
 
 
-                        sQuery = "UPDATE tbMøter SET [Dato] = " & sFormatedStarTime & " WHERE ID=" & LSEventID
+                        sQuery = "UPDATE tbMøter SET [Dato] = " & sFormattedStartDate & " WHERE ID=" & LSEventID
                         command = New OleDb.OleDbCommand(sQuery, LSPlanconnection)
                         command.CommandText = sQuery
                         command.ExecuteNonQuery()
