@@ -129,8 +129,6 @@ Public Class TelsaLiaPlannerSyncronize
         Dim resourceInTopOrgGuid As System.Guid
         Dim orgSearch As New no.medarbeideren.Resources.ResourcesService
 
-        Dim EventsServiceAddress As String
-        Dim ResourcesServiceAddress As String
         Dim szSavedTopOrgGUID As String
         szSavedTopOrgGUID = readSavedContextGUID()
 
@@ -167,15 +165,13 @@ Public Class TelsaLiaPlannerSyncronize
                     ' unchanged.
                     contextAddress = userContext.ContextAddresses(0)
                     _PlannerUserGUID = userContext.PlannerUserId
-                    EventsServiceAddress = contextAddress.Replace("RO/ServerIsapi.dll/bin", "WS/EventsService.asmx")
-                    _PlannerEventsURL = EventsServiceAddress
+                    _PlannerEventsURL = contextAddress.Replace("RO/ServerIsapi.dll/bin", "WS/EventsService.asmx")
 
                     If log.IsDebugEnabled Then
                         log.Debug("Synching with EventsServiceAddress: " & _PlannerEventsURL)
                     End If
 
-                    ResourcesServiceAddress = contextAddress.Replace("RO/ServerIsapi.dll/bin", "WS/ResourcesService.asmx")
-                    _PlannerResourcesURL = ResourcesServiceAddress
+                    _PlannerResourcesURL = contextAddress.Replace("RO/ServerIsapi.dll/bin", "WS/ResourcesService.asmx")
                     If log.IsDebugEnabled Then
                         log.Debug("Synching with ResourcesServiceAddress: " & _PlannerResourcesURL)
                     End If
@@ -205,15 +201,13 @@ Public Class TelsaLiaPlannerSyncronize
                 End If
                 contextAddress = userContext.ContextAddresses(0)
                 _PlannerUserGUID = userContext.PlannerUserId
-                EventsServiceAddress = contextAddress.Replace("RO/ServerIsapi.dll/bin", "WS/EventsService.asmx")
-                _PlannerEventsURL = EventsServiceAddress
+                _PlannerEventsURL = contextAddress.Replace("RO/ServerIsapi.dll/bin", "WS/EventsService.asmx")
 
                 If log.IsDebugEnabled Then
                     log.Debug("Synching with EventsServiceAddress: " & _PlannerEventsURL)
                 End If
 
-                ResourcesServiceAddress = contextAddress.Replace("RO/ServerIsapi.dll/bin", "WS/ResourcesService.asmx")
-                _PlannerResourcesURL = ResourcesServiceAddress
+                _PlannerResourcesURL = contextAddress.Replace("RO/ServerIsapi.dll/bin", "WS/ResourcesService.asmx")
                 If log.IsDebugEnabled Then
                     log.Debug("Synching with ResourcesServiceAddress: " & _PlannerResourcesURL)
                 End If
@@ -972,13 +966,9 @@ Public Class TelsaLiaPlannerSyncronize
 
 
                     Else
-                        Dim dummy As System.Guid
-                        dummy = New Guid()
-                        dummy = Guid.Empty
-
                         ' No planner event is mapped for this LWID, so the action is closed with
                         ' an empty GUID.
-                        saveEditActionInfo(row("ID"), dummy, connection)
+                        saveEditActionInfo(row("ID"), Guid.Empty, connection)
                     End If
 
 
@@ -1238,13 +1228,9 @@ Public Class TelsaLiaPlannerSyncronize
 
 
                     Else
-                        Dim dummy As System.Guid
-                        dummy = New Guid()
-                        dummy = Guid.Empty
-
                         ' No planner event is mapped for this LWID, so the action is closed with
                         ' an empty GUID.
-                        saveEditActionInfo(row("ID"), dummy, connection)
+                        saveEditActionInfo(row("ID"), Guid.Empty, connection)
 
                     End If
 
@@ -1291,11 +1277,7 @@ Public Class TelsaLiaPlannerSyncronize
 
 
                     Else
-                        Dim dummy As System.Guid
-                        dummy = New Guid()
-                        dummy = Guid.Empty
-
-                        saveEditActionInfo(row("ID"), dummy, connection)
+                        saveEditActionInfo(row("ID"), Guid.Empty, connection)
 
                         If log.IsDebugEnabled Then
                             log.Debug("LW-event does not exist in LP: " & row("LWID"))
@@ -1480,9 +1462,6 @@ Public Class TelsaLiaPlannerSyncronize
     Private Function getLocationLabel(ByVal LPLocation As no.medarbeideren.Events.ResourceItem, ByVal DefaultColor As Integer, ByVal connection As System.Data.OleDb.OleDbConnection) As cPlannerLabel
 
         Dim ResultCPlannerLabel As New cPlannerLabel
-        ' ReturnCPlannerLabel refers to the same object, so the fields set below are what gets
-        ' returned.
-        Dim ReturnCPlannerLabel As cPlannerLabel = ResultCPlannerLabel
         Dim LabelGuid As System.Guid
         Dim sLabelID As String
         Try
@@ -1504,7 +1483,7 @@ Public Class TelsaLiaPlannerSyncronize
                 ResultCPlannerLabel.Color = DefaultColor
             End If
 
-            Return ReturnCPlannerLabel
+            Return ResultCPlannerLabel
 
 
         Catch ex As Exception
@@ -1769,13 +1748,10 @@ Public Class TelsaLiaPlannerSyncronize
 
         Dim ResourcesReturned As no.medarbeideren.Resources.ResourceItem() = Nothing
         Try
-            Dim LPResources As no.medarbeideren.Resources.ResourceItem()
             Dim ResourcesService As New no.medarbeideren.Resources.ResourcesService
             ResourcesService.Url = _PlannerResourcesURL
 
-            LPResources = ResourcesService.GetGroups(_User.LPUserName, _User.LPPassWord, _LSProductGuid)
-
-            ResourcesReturned = LPResources
+            ResourcesReturned = ResourcesService.GetGroups(_User.LPUserName, _User.LPPassWord, _LSProductGuid)
         Catch ex As Exception
             MsgBox("Error getting groups: " & ex.Message, MsgBoxStyle.Exclamation)
         End Try
@@ -1787,13 +1763,10 @@ Public Class TelsaLiaPlannerSyncronize
 
         Dim ResourcesReturned As no.medarbeideren.Resources.ResourceItem() = Nothing
         Try
-            Dim LPResources As no.medarbeideren.Resources.ResourceItem()
             Dim ResourcesService As New no.medarbeideren.Resources.ResourcesService
             ResourcesService.Url = _PlannerResourcesURL
 
-            LPResources = ResourcesService.GetLocations(_User.LPUserName, _User.LPPassWord, _LWProductGuid)
-
-            ResourcesReturned = LPResources
+            ResourcesReturned = ResourcesService.GetLocations(_User.LPUserName, _User.LPPassWord, _LWProductGuid)
         Catch ex As Exception
             MsgBox("Error getting locations: " & ex.Message, MsgBoxStyle.Exclamation)
         End Try
@@ -1809,14 +1782,11 @@ Public Class TelsaLiaPlannerSyncronize
 
         Dim ResourcesReturned As no.medarbeideren.Resources.ResourceItem() = Nothing
         Try
-            Dim LPResources As no.medarbeideren.Resources.ResourceItem()
             Dim ResourcesService As New no.medarbeideren.Resources.ResourcesService
             ResourcesService.Url = _PlannerResourcesURL
 
 
-            LPResources = ResourcesService.GetUsersLocations(_User.LPUserName, _User.LPPassWord, _LWProductGuid, _PlannerUserGUID)
-
-            ResourcesReturned = LPResources
+            ResourcesReturned = ResourcesService.GetUsersLocations(_User.LPUserName, _User.LPPassWord, _LWProductGuid, _PlannerUserGUID)
         Catch ex As Exception
             MsgBox("Error getting locations: " & ex.Message, MsgBoxStyle.Exclamation)
         End Try
@@ -1828,13 +1798,10 @@ Public Class TelsaLiaPlannerSyncronize
 
         Dim ResourcesReturned As no.medarbeideren.Resources.ResourceItem() = Nothing
         Try
-            Dim LPResources As no.medarbeideren.Resources.ResourceItem()
             Dim ResourcesService As New no.medarbeideren.Resources.ResourcesService
             ResourcesService.Url = _PlannerResourcesURL
 
-            LPResources = ResourcesService.GetOrganizations(_User.LPUserName, _User.LPPassWord, _LWProductGuid)
-
-            ResourcesReturned = LPResources
+            ResourcesReturned = ResourcesService.GetOrganizations(_User.LPUserName, _User.LPPassWord, _LWProductGuid)
         Catch ex As Exception
             MsgBox("Error getting organizations: " & ex.Message, MsgBoxStyle.Exclamation)
         End Try
@@ -1846,14 +1813,11 @@ Public Class TelsaLiaPlannerSyncronize
 
         Dim ResourcesReturned As no.medarbeideren.Resources.ResourceItem() = Nothing
         Try
-            Dim LPResources As no.medarbeideren.Resources.ResourceItem()
             Dim ResourcesService As New no.medarbeideren.Resources.ResourcesService
             ResourcesService.Url = _PlannerResourcesURL
 
 
-            LPResources = ResourcesService.GetUsersOrganizations(_User.LPUserName, _User.LPPassWord, _LWProductGuid, _PlannerUserGUID)
-
-            ResourcesReturned = LPResources
+            ResourcesReturned = ResourcesService.GetUsersOrganizations(_User.LPUserName, _User.LPPassWord, _LWProductGuid, _PlannerUserGUID)
 
         Catch ex As Exception
             MsgBox("Error getting organizations: " & ex.Message, MsgBoxStyle.Exclamation)
@@ -1866,7 +1830,6 @@ Public Class TelsaLiaPlannerSyncronize
 
         Dim ResourcesService As New no.medarbeideren.Resources.ResourcesService
         Dim LPContacts As no.medarbeideren.Resources.ResourceItem() = Nothing
-        Dim ReturnValue As no.medarbeideren.Resources.ResourceItem()
 
         Try
             ResourcesService.Url = _PlannerResourcesURL
@@ -1875,8 +1838,7 @@ Public Class TelsaLiaPlannerSyncronize
             MsgBox("getLPContacts: " & ex.Message)
         End Try
 
-        ReturnValue = LPContacts
-        Return ReturnValue
+        Return LPContacts
 
     End Function
     Private Function getEventGuid(ByVal LWEventID As Integer, ByVal connection As System.Data.OleDb.OleDbConnection) As System.Guid
@@ -2324,7 +2286,7 @@ Public Class TelsaLiaPlannerSyncronize
                 ' fails to parse is skipped before the counter moves. The final Add runs even for
                 ' an empty batch, so a row count that is an exact multiple of 199 ends with an
                 ' empty array.
-                Dim i As Object = 1
+                Dim i As Integer = 1
 
                 Dim EventsToFetch As New System.Collections.Generic.List(Of System.Guid)
 
@@ -2841,11 +2803,9 @@ Public Class TelsaLiaPlannerSyncronize
                 If FormatDateTime(LWCurrentDate, DateFormat.ShortDate) <> FormatDateTime(LPEvent.StartDateTime, DateFormat.ShortDate) Then
                     Try
                         If IsSQL(_LWPlanConnectionString) Then
-                            Dim SQLDateString As String = "'" & LPEvent.StartDateTime.ToString("yyyyMMdd") & "'"
-                            sFormattedStartDate = SQLDateString
+                            sFormattedStartDate = "'" & LPEvent.StartDateTime.ToString("yyyyMMdd") & "'"
                         Else
-                            Dim SQLDateString As String = "#" & Format(LPEvent.StartDateTime, "yyyy") & "-" & Format(LPEvent.StartDateTime, "MM") & "-" & Format(LPEvent.StartDateTime, "dd") & "#"
-                            sFormattedStartDate = SQLDateString
+                            sFormattedStartDate = "#" & Format(LPEvent.StartDateTime, "yyyy") & "-" & Format(LPEvent.StartDateTime, "MM") & "-" & Format(LPEvent.StartDateTime, "dd") & "#"
                         End If
 
                         ' The literal is 'yyyyMMdd' for SQL Server, which it reads regardless of
@@ -3008,11 +2968,9 @@ Public Class TelsaLiaPlannerSyncronize
                 If FormatDateTime(LSCurrentDate, DateFormat.ShortDate) <> FormatDateTime(LPEvent.StartDateTime, DateFormat.ShortDate) Then
                     Try
                         If IsSQL(_LWPlanConnectionString) Then
-                            Dim SQLDateString As String = "'" & LPEvent.StartDateTime.ToString("yyyyMMdd") & "'"
-                            sFormattedStartDate = SQLDateString
+                            sFormattedStartDate = "'" & LPEvent.StartDateTime.ToString("yyyyMMdd") & "'"
                         Else
-                            Dim SQLDateString As String = "#" & Format(LPEvent.StartDateTime, "yyyy") & "-" & Format(LPEvent.StartDateTime, "MM") & "-" & Format(LPEvent.StartDateTime, "dd") & "#"
-                            sFormattedStartDate = SQLDateString
+                            sFormattedStartDate = "#" & Format(LPEvent.StartDateTime, "yyyy") & "-" & Format(LPEvent.StartDateTime, "MM") & "-" & Format(LPEvent.StartDateTime, "dd") & "#"
                         End If
 
 
