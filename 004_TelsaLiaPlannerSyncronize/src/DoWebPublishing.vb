@@ -102,16 +102,16 @@ Public Class DoWebPublishing
     ''' Nothing.
     ''' </summary>
     Public Function DoPublish() As Boolean
-        Dim bFound As Boolean, bRetval As Boolean
+        Dim bAddField As Boolean, bRetval As Boolean
         Dim oPublishingField As PublishingField
 
         Dim sr As System.IO.StreamReader
         Dim sPubContent As String
         Dim iCount As Integer, iStartPos As Integer, iEndPos As Integer, sMergeField As String
-        Dim imp As LWMinister
+        Dim oMinister As LWMinister
         Dim oPF As PublishingField
 
-        Dim leftChar As String, rightchar As String, sEtter As String, l_bRetval As Boolean, lException As Exception
+        Dim leftChar As String, rightchar As String, sEtter As String, l_bRetval As Boolean
 
         Dim l_fieldList As Collections.Generic.List(Of PublishingField) = New Collections.Generic.List(Of PublishingField)
 
@@ -124,23 +124,23 @@ Public Class DoWebPublishing
                 'Load the LW values into a collection of PublishingField
                 l_fieldList = getService(_LWEventID)
 
-                ' bFound True means no existing field matched yet. Matching compares FieldName
+                ' bAddField stays True while no existing field matched. Matching compares FieldName
                 ' with the function exactly, and the name is appended to every match. Example: two
                 ' entries with function "Prest" give one field PREST with value "A B, C D".
-                For Each imp In _LWSheduledMinisters
-                    bFound = True
+                For Each oMinister In _LWSheduledMinisters
+                    bAddField = True
                     For Each oPub As PublishingField In l_fieldList
-                        If oPub.FieldName = imp.MinisterFunction Then
-                            oPub.FieldValue &= ", " & imp.FirstName & " " & imp.LastName
-                            bFound = False
+                        If oPub.FieldName = oMinister.MinisterFunction Then
+                            oPub.FieldValue &= ", " & oMinister.FirstName & " " & oMinister.LastName
+                            bAddField = False
                         End If
                     Next
-                    If bFound Then
+                    If bAddField Then
                         oPF = New PublishingField()
-                        oPF.FieldName = imp.MinisterFunction
+                        oPF.FieldName = oMinister.MinisterFunction
                         oPF.FieldType = fldTypeStaff
-                        oPF.FieldValue = imp.FirstName & " " & imp.LastName
-                        oPF.MergeFieldName = imp.MinisterFunction.ToUpper
+                        oPF.FieldValue = oMinister.FirstName & " " & oMinister.LastName
+                        oPF.MergeFieldName = oMinister.MinisterFunction.ToUpper
                         l_fieldList.Add(oPF)
                     End If
                 Next
@@ -206,8 +206,7 @@ Public Class DoWebPublishing
                     If log.IsDebugEnabled Then log.Debug("Retur fra  SetExternalPublishTextS: " & bRetval.ToString)
                     l_bRetval = bRetval
                 Catch ex As Exception
-                    lException = ex
-                    If log.IsDebugEnabled Then log.Debug("Error in DoPublish when executing SetExternalPublishText: " & lException.Message)
+                    If log.IsDebugEnabled Then log.Debug("Error in DoPublish when executing SetExternalPublishText: " & ex.Message)
                 End Try
 
             End If
@@ -227,7 +226,7 @@ Public Class DoWebPublishing
         Dim sSourceConnString As String = String.Empty
         sSourceConnString = getLWSystemConnectionString()
 
-        Dim i As Integer, sFileName As String, sFileName2 As String, sSQL As String, sTemp As String, sPath As String
+        Dim i As Integer, sSubLanguage As String, sSystemFile As String, sSQL As String, sTemp As String, sPath As String
         ' Doubling quotes keeps the name a single SQL literal: St. Peter's becomes 'St. Peter''s'.
         sSQL = "SELECT ID FROM tbChurches WHERE Name='" & Replace(sLocation, "'", "''") & "'"
         ' The church ID comes from the plan database passed in, but both option lookups use the
@@ -256,12 +255,12 @@ Public Class DoWebPublishing
         End Try
 
         ' LABSYS.SYS is expected in the same folder as the system file named in the INI.
-        sFileName2 = ReadINI("Files", "SystemFile", _LWIniFile)
-        sPath = System.IO.Path.GetDirectoryName(sFileName2)
+        sSystemFile = ReadINI("Files", "SystemFile", _LWIniFile)
+        sPath = System.IO.Path.GetDirectoryName(sSystemFile)
         'Load from LABSYS.SYS
-        sFileName = ReadINI("Language", "Sublanguage", sPath & "\LABSYS.SYS")
+        sSubLanguage = ReadINI("Language", "Sublanguage", sPath & "\LABSYS.SYS")
         ' A missing key yields "None" from ReadINI, so it falls to SUB_LANG_DEFAULT.
-        Select Case sFileName
+        Select Case sSubLanguage
             Case "NY"
                 retval = SUB_LANG_1
             Case "BM"
@@ -283,13 +282,11 @@ Public Class DoWebPublishing
         Dim l_fieldList As Collections.Generic.List(Of PublishingField) = New Collections.Generic.List(Of PublishingField)
         Dim p As PublishingField
         Dim lData As DBUtilsMan.DBUtils, dt As DataTable, dr As DataRow
-        Dim l_sConnectionstring As String
 
         Dim l_sSQL As String = ("SELECT Date, Time, Feast, Theme, ServType, Location, DayColor, Coffe, Donation, Music, Detail_ID, Sermon_ID, BibTxt_ID, BibRef, Template_ID, Feast_ID, Communion, Baptizm, FamilyService, OTReading, EPReading FROM tbMainPlan WHERE ID=" & LWEventID)
 
         Try
-            l_sConnectionstring = _LWPlanConnectionString
-            lData = New DBUtilsMan.DBUtils(False, l_sConnectionstring)
+            lData = New DBUtilsMan.DBUtils(False, _LWPlanConnectionString)
             dt = lData.LoadDataTable(l_sSQL)
             If dt.Rows.Count > 0 Then
                 dr = dt.Rows(0)
@@ -472,30 +469,30 @@ Public Class DoWebPublishing
     ''' -1 gives "Ingen", and any code outside -1 to 6 gives "Ukjent".
     ''' </summary>
     Private Function resolveDayColor(ByVal iColor As Integer) As String
-        Dim iRetval As String = String.Empty
+        Dim sRetval As String = String.Empty
 
         Select Case iColor
             Case LIT_NONE
-                iRetval = "Ingen"
+                sRetval = "Ingen"
             Case LIT_WHITE
-                iRetval = "Hvit"
+                sRetval = "Hvit"
             Case LIT_VIOLET
-                iRetval = "Fiolett"
+                sRetval = "Fiolett"
             Case LIT_GREEN
-                iRetval = "Grønn"
+                sRetval = "Grønn"
             Case LIT_RED
-                iRetval = "Rød"
+                sRetval = "Rød"
             Case LIT_BLACK
-                iRetval = "Sort"
+                sRetval = "Sort"
             Case LIT_BLUE
-                iRetval = "Blå"
+                sRetval = "Blå"
             Case LIT_SCARLET
-                iRetval = "Scarlet"
+                sRetval = "Scarlet"
             Case Else
-                iRetval = "Ukjent"
+                sRetval = "Ukjent"
         End Select
 
-        Return iRetval
+        Return sRetval
 
     End Function
 
@@ -581,12 +578,11 @@ Public Class DoWebPublishing
     End Function
 
     ''' <summary>
-    ''' Case isSQLServer compares against True, so False selects the Jet LiturgyFile and True reuses
-    ''' the plan connection string. Returns "" when the INI or the liturgy file is missing.
+    ''' When _bIsSQL is False the Jet LiturgyFile is used, and when True the plan connection string.
+    ''' Returns "" when the INI or the liturgy file is missing.
     ''' </summary>
     Private Function getLWLiturgyConnectionString() As String
         Dim sRetval As String = String.Empty
-        Dim isSQLServer As Boolean = True
         Dim sFileName As String = String.Empty
 
         Select Case _bIsSQL
@@ -597,7 +593,7 @@ Public Class DoWebPublishing
                         sRetval = "Data Source=" & Chr(34) & sFileName & Chr(34) & ";Provider=Microsoft.Jet.OLEDB.4.0"
                     End If
                 End If
-            Case isSQLServer
+            Case True
                 sRetval = _LWPlanConnectionString
         End Select
         Return sRetval
