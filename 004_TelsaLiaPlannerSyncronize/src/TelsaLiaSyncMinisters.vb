@@ -156,7 +156,7 @@ Public Class TelsaLiaSyncMinisters
             Dim sFirstName As String = ""
             Dim sLastName As String = ""
             Dim dataset As New DataSet
-            Dim old As DataRow
+            Dim rowStaff As DataRow
             sSQL = ""
             Dim strMarker As String
             ' SQL Server literals take single quotes and Jet literals are written with double
@@ -179,25 +179,25 @@ Public Class TelsaLiaSyncMinisters
                 Case InsertFirstName
                     sSQL = "SELECT * FROM tbStaff WHERE [FirstName] =" & strMarker & sCaption & strMarker
                 Case InsertFirstAndLast
-                    Dim arSurname As String()
+                    Dim arNameParts As String()
                     ' The caption is split on single spaces and the last word becomes the last
                     ' name. Two words give a one-word first name and three words a two-word first
                     ' name, so "A B C" gives FirstName "A B" and LastName "C". One word, or more
                     ' than three, leaves the first name empty. Doubled spaces add empty words that
                     ' change the count.
-                    arSurname = Split(sCaption, Chr(32))
+                    arNameParts = Split(sCaption, Chr(32))
                     'Need to handle (how to separate firstname from lastname varies according to
                     'planner definitions)
                     '   Case 1: One firstname, one lastname
                     '   Case 2: More firstname, one lastname
                     'Get lastname
-                    sLastName = arSurname(arSurname.Length - 1)
+                    sLastName = arNameParts(arNameParts.Length - 1)
                     'Get firstname
-                    Select Case arSurname.Length
+                    Select Case arNameParts.Length
                         Case 2
-                            sFirstName = arSurname(0)
+                            sFirstName = arNameParts(0)
                         Case 3
-                            sFirstName = arSurname(0) + " " + arSurname(1)
+                            sFirstName = arNameParts(0) + " " + arNameParts(1)
                     End Select
                     'Generate SQL
                     sSQL = "SELECT * FROM tbStaff WHERE [FirstName] =" & strMarker & sFirstName & strMarker & " AND [LastName] =" & strMarker & sLastName & strMarker
@@ -227,22 +227,22 @@ Public Class TelsaLiaSyncMinisters
                     Case InsertAbbreviation
                         If Not Resolved Then
                             'Attempts to resolve the minister - using InsertFirstAndLast
-                            Dim arSurname As String()
-                            arSurname = Split(sCaption, Chr(32))
+                            Dim arNameParts As String()
+                            arNameParts = Split(sCaption, Chr(32))
                             'Need to handle (how to separate firstname from lastname varies according to
                             'planner definitions)
                             '   Case 1: One firstname, one lastname
                             '   Case 2: More firstname, one lastname
                             'Get lastname
-                            If arSurname.Length > 1 Then
+                            If arNameParts.Length > 1 Then
                                 ' The Length > 1 guard skips this query for a one-word caption.
-                                sLastName = arSurname(arSurname.Length - 1)
+                                sLastName = arNameParts(arNameParts.Length - 1)
                                 'Get firstname
-                                Select Case arSurname.Length
+                                Select Case arNameParts.Length
                                     Case 2
-                                        sFirstName = arSurname(0)
+                                        sFirstName = arNameParts(0)
                                     Case 3
-                                        sFirstName = arSurname(0) + " " + arSurname(1)
+                                        sFirstName = arNameParts(0) + " " + arNameParts(1)
                                 End Select
                                 'Generate SQL
                                 Try
@@ -303,21 +303,21 @@ Public Class TelsaLiaSyncMinisters
                         End If
                         If Not Resolved Then
                             'Attempts to resolve the minister - using InsertFirstAndLast
-                            Dim arSurname As String()
-                            arSurname = Split(sCaption, Chr(32))
+                            Dim arNameParts As String()
+                            arNameParts = Split(sCaption, Chr(32))
                             'Need to handle (how to separate firstname from lastname varies according to
                             'planner definitions)
                             '   Case 1: One firstname, one lastname
                             '   Case 2: More firstname, one lastname
-                            If arSurname.Length > 1 Then
+                            If arNameParts.Length > 1 Then
                                 'Get lastname
-                                sLastName = arSurname(arSurname.Length - 1)
+                                sLastName = arNameParts(arNameParts.Length - 1)
                                 'Get firstname
-                                Select Case arSurname.Length
+                                Select Case arNameParts.Length
                                     Case 2
-                                        sFirstName = arSurname(0)
+                                        sFirstName = arNameParts(0)
                                     Case 3
-                                        sFirstName = arSurname(0) + " " + arSurname(1)
+                                        sFirstName = arNameParts(0) + " " + arNameParts(1)
                                 End Select
                                 'Generate SQL
                                 sSQL = "SELECT * FROM tbStaff WHERE [FirstName] =" & strMarker & sFirstName & strMarker & " AND [LastName] =" & strMarker & sLastName & strMarker
@@ -407,21 +407,21 @@ Public Class TelsaLiaSyncMinisters
                         End If
                         If Not Resolved Then
                             'Attempts to resolve the minister - using InsertFirstAndLast
-                            Dim arSurname As String()
-                            arSurname = Split(sCaption, Chr(32))
+                            Dim arNameParts As String()
+                            arNameParts = Split(sCaption, Chr(32))
                             'Need to handle (how to separate firstname from lastname varies according to
                             'planner definitions)
                             '   Case 1: One firstname, one lastname
                             '   Case 2: More firstname, one lastname
                             'Get lastname
-                            If arSurname.Length > 1 Then
-                                sLastName = arSurname(arSurname.Length - 1)
+                            If arNameParts.Length > 1 Then
+                                sLastName = arNameParts(arNameParts.Length - 1)
                                 'Get firstname
-                                Select Case arSurname.Length
+                                Select Case arNameParts.Length
                                     Case 2
-                                        sFirstName = arSurname(0)
+                                        sFirstName = arNameParts(0)
                                     Case 3
-                                        sFirstName = arSurname(0) + " " + arSurname(1)
+                                        sFirstName = arNameParts(0) + " " + arNameParts(1)
                                 End Select
                                 'Generate SQL
                                 sSQL = "SELECT * FROM tbStaff WHERE [FirstName] =" & strMarker & sFirstName & strMarker & " AND [LastName] =" & strMarker & sLastName & strMarker
@@ -461,14 +461,14 @@ Public Class TelsaLiaSyncMinisters
                     ' Later queries run only while earlier ones found no rows, and every query
                     ' reads tbStaff into the same dataset table. So the first row comes from the
                     ' first query that matched. Any further matching rows are ignored.
-                    old = dataset.Tables(0).Rows(0)
+                    rowStaff = dataset.Tables(0).Rows(0)
                     mnsResult = New LWMinister
                     mnsResult.CaptionInServicePlan = Minister.CaptionInServicePlan
                     mnsResult.MinisterFunction = Minister.MinisterFunction
                     ' Concatenating with "" turns a DBNull column into an empty string.
-                    mnsResult.Abbreviation = "" & old.Item("Sign")
-                    mnsResult.FirstName = "" & old.Item("FirstName")
-                    mnsResult.LastName = "" & old.Item("LastName")
+                    mnsResult.Abbreviation = "" & rowStaff.Item("Sign")
+                    mnsResult.FirstName = "" & rowStaff.Item("FirstName")
+                    mnsResult.LastName = "" & rowStaff.Item("LastName")
                     'Return value...
                 End If
                 ' An unmatched caption is still returned, with the whole caption as the last name
