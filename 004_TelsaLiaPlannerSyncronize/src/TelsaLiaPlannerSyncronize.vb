@@ -2705,7 +2705,7 @@ Public Class TelsaLiaPlannerSyncronize
 
                 row = LWDataset.Tables(0).Rows(0)
 
-                sPopupText = String.Concat(My.Resources.UIResources.String4, " ", row("ServType"), " ", row("Date"), " - ", FormatDateTime(CType(row("Time"), Date), DateFormat.ShortTime), " - ", row("Location"), vbNewLine, My.Resources.UIResources.String5)
+                sPopupText = String.Concat(My.Resources.UIResources.ServiceDeletedInPlanner, " ", row("ServType"), " ", row("Date"), " - ", FormatDateTime(CType(row("Time"), Date), DateFormat.ShortTime), " - ", row("Location"), vbNewLine, My.Resources.UIResources.AskRecreateService)
 
                 PopupReply = MsgBox(sPopupText, MsgBoxStyle.YesNo)
 
@@ -2731,7 +2731,7 @@ Public Class TelsaLiaPlannerSyncronize
                             log.Debug("User selected NO to recreate in resolveDeletedEvent")
                         End If
 
-                        sPopupText = My.Resources.UIResources.String6
+                        sPopupText = My.Resources.UIResources.ServiceNoLongerSynced
                         MsgBox(sPopupText, MsgBoxStyle.Information)
 
                         saveActionDeleteInfo(0, connection, LWEventID)

@@ -45,21 +45,21 @@ Namespace My.Resources
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String4() As String
+        Friend Shared ReadOnly Property ServiceDeletedInPlanner() As String
             Get
-                Return ResourceManager.GetString("String4", resourceCulture)
+                Return ResourceManager.GetString("ServiceDeletedInPlanner", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String5() As String
+        Friend Shared ReadOnly Property AskRecreateService() As String
             Get
-                Return ResourceManager.GetString("String5", resourceCulture)
+                Return ResourceManager.GetString("AskRecreateService", resourceCulture)
             End Get
         End Property
         
-        Friend Shared ReadOnly Property String6() As String
+        Friend Shared ReadOnly Property ServiceNoLongerSynced() As String
             Get
-                Return ResourceManager.GetString("String6", resourceCulture)
+                Return ResourceManager.GetString("ServiceNoLongerSynced", resourceCulture)
             End Get
         End Property
     End Class
