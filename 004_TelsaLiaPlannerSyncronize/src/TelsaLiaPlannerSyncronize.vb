@@ -532,7 +532,7 @@ Public Class TelsaLiaPlannerSyncronize
             LPContacts = Nothing
             LPGroups = Nothing
             sQuery = String.Empty
-            Dim command2 As Object
+            Dim command2 As OleDb.OleDbCommand
             Dim Adapter2 As OleDb.OleDbDataAdapter
             Dim Results2 As DataSet
 
@@ -2166,7 +2166,7 @@ Public Class TelsaLiaPlannerSyncronize
         Dim bDeleteEvent As Boolean
         Dim LPService As no.medarbeideren.Events.EventsService = New no.medarbeideren.Events.EventsService
         Dim LPEvent As no.medarbeideren.Events.EventSerialized = Nothing
-        Dim LWDataSet2 As DataSet = New DataSet
+        Dim LWDisplayedServices As DataSet = New DataSet
         Dim LWLocations As System.Collections.Generic.List(Of String) = New List(Of String)
         Dim bServiceIsDisplayed As Boolean
         Dim LWServiceQuery As String = String.Empty
@@ -2257,11 +2257,11 @@ Public Class TelsaLiaPlannerSyncronize
                 Try
                     Dim command As OleDb.OleDbCommand = New OleDb.OleDbCommand(sSQLString, lwConnection)
                     Dim Adapter As OleDb.OleDbDataAdapter = New OleDb.OleDbDataAdapter(command)
-                    Adapter.Fill(LWDataSet2)
+                    Adapter.Fill(LWDisplayedServices)
 
                     ' A filter query that returns no rows, or throws, is dropped, so every row is
                     ' checked rather than none.
-                    If LWDataSet2.Tables(0).Rows.Count > 0 Then
+                    If LWDisplayedServices.Tables(0).Rows.Count > 0 Then
                         bUseSQLFilter = True
 
                     Else
@@ -2337,11 +2337,11 @@ Public Class TelsaLiaPlannerSyncronize
                 For Each GuidArray As System.Guid() In LWEventsList
                     ' There is one service call per batch. A duplicate event id across the
                     ' responses makes Dictionary.Add throw, and the rethrow below ends validation.
-                    Dim thisres As no.medarbeideren.Events.EventSerialized() = LPService.GetEventsByIds(_User.LPUserName, _User.LPPassWord, _LWProductGuid, GuidArray)
+                    Dim fetchedEvents As no.medarbeideren.Events.EventSerialized() = LPService.GetEventsByIds(_User.LPUserName, _User.LPPassWord, _LWProductGuid, GuidArray)
 
-                    For Each thisRes2 As no.medarbeideren.Events.EventSerialized In thisres
+                    For Each fetchedEvent As no.medarbeideren.Events.EventSerialized In fetchedEvents
 
-                        LWEventsDictionary.Add(thisRes2.PK_EventId, thisRes2)
+                        LWEventsDictionary.Add(fetchedEvent.PK_EventId, fetchedEvent)
 
                     Next
 
@@ -2364,7 +2364,7 @@ Public Class TelsaLiaPlannerSyncronize
 
                 ' Check the record actually should be processed.
                 If bUseSQLFilter Then
-                    bServiceIsDisplayed = LWServiceIsDisplayed(row, LWDataSet2)
+                    bServiceIsDisplayed = LWServiceIsDisplayed(row, LWDisplayedServices)
 
                 Else
                     bServiceIsDisplayed = True
@@ -2488,7 +2488,7 @@ Public Class TelsaLiaPlannerSyncronize
         Dim bDeleteEvent As Boolean
         Dim LPService As no.medarbeideren.Events.EventsService = New no.medarbeideren.Events.EventsService
         Dim LPEvent As no.medarbeideren.Events.EventSerialized
-        Dim LWDataSet2 As DataSet = New DataSet
+        Dim LWDisplayedServices As DataSet = New DataSet
         Dim LSLocations As System.Collections.Generic.List(Of String) = New List(Of String)
         Dim bServiceIsDisplayed As Boolean
         Dim LWServiceQuery As String = String.Empty
@@ -2779,7 +2779,7 @@ Public Class TelsaLiaPlannerSyncronize
         Dim ResourcesToAssign As System.Collections.Generic.List(Of no.medarbeideren.Events.ResourceItem) = New System.Collections.Generic.List(Of no.medarbeideren.Events.ResourceItem)
         Dim preLPEventResource As no.medarbeideren.Events.ResourceItem
         Dim sLWEventLocation As String = String.Empty
-        Dim sLPEventLocation As no.medarbeideren.Events.ResourceItem
+        Dim LPEventLocation As no.medarbeideren.Events.ResourceItem
         Dim sFormattedStartDate As String
         Dim SyncMinisters As TelsaLiaSyncMinisters
         Dim bHasChangedMinisters As Boolean
@@ -2864,16 +2864,16 @@ Public Class TelsaLiaPlannerSyncronize
                 Next
 
                 If Not bCheckLocation Then
-                    sLPEventLocation = Nothing
+                    LPEventLocation = Nothing
 
                     For Each preLPEventResource In LPEvent.ScheduledResources
                         If preLPEventResource.ResourceType = 2 Then
-                            sLPEventLocation = preLPEventResource
+                            LPEventLocation = preLPEventResource
                             Exit For
                         End If
                     Next
 
-                    If Not sLPEventLocation Is Nothing Then
+                    If Not LPEventLocation Is Nothing Then
 
                         'Get the first match in TelsaLia 
                         For Each preLWLocation As String In LWLocations
@@ -2881,13 +2881,13 @@ Public Class TelsaLiaPlannerSyncronize
                             ' The planner's location is written back only when a tbChurches name
                             ' equals it exactly. Otherwise the local location is left as it is
                             ' even though the planner shows another.
-                            If preLWLocation = sLPEventLocation.ResourceCaption Then
+                            If preLWLocation = LPEventLocation.ResourceCaption Then
                                 Try
                                     sQuery = "UPDATE tbMainPlan SET [Location] = ? WHERE ID=" & LWEventID
 
                                     command = New OleDb.OleDbCommand(sQuery, LWPlanconnection)
                                     command.CommandText = sQuery
-                                    command.Parameters.AddWithValue("@Location", sLPEventLocation.ResourceCaption)
+                                    command.Parameters.AddWithValue("@Location", LPEventLocation.ResourceCaption)
                                     command.ExecuteNonQuery()
 
                                 Catch ex As Exception
